@@ -12,40 +12,6 @@ Namespace ASP
         Private Shared __stringResource As Object
         Private Shared __fileDependencies As Object
 
-        Protected WithEvents ScriptManager1 As Global.System.Web.UI.ScriptManager
-
-        Protected WithEvents updateProgress1 As Global.System.Web.UI.UpdateProgress
-
-        Protected WithEvents divTitle As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-        Protected WithEvents hdnChanged As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-        Protected WithEvents txtGravida As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        Protected WithEvents txtPara As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        Protected WithEvents txtlivebirth As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        Protected WithEvents txttotabortions As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        Protected WithEvents txtEctopic As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        Protected WithEvents txtStillbirths As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        Protected WithEvents txtwifeoccupation As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        Protected WithEvents txthusoccupation As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        Protected WithEvents txtHusbandBG As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        Protected WithEvents divconfirmation As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-        Protected WithEvents txtOtherDiagnosis As Global.System.Web.UI.HtmlControls.HtmlTextArea
-
-        Protected WithEvents hidNewflag As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-        Protected WithEvents hdnPregMode As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
         <DebuggerNonUserCode()> _
         Public Sub New()
             MyBase.New()

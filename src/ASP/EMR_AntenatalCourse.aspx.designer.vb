@@ -251,7 +251,7 @@ Partial Public Class emr_antenatalcourse_aspx
 
         Dim __ctrl1 As System.Web.UI.DataBoundLiteralControl = Me.__BuildControl__control55
         __parser.AddParsedSubObject(__ctrl1)
-        Dim __ctrl2 As System.Web.UI.DataBoundLiteralControl = Me.__BuildControl__control56
+        Dim __ctrl2 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control56
         __parser.AddParsedSubObject(__ctrl2)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                         "))
         Dim __ctrl3 As System.Web.UI.HtmlControls.HtmlInputHidden = Me.__BuildControl__control57

@@ -5,51 +5,6 @@ Namespace ASP
 Partial Public Class emr_antenatalcourse_aspx
     Inherits Global.EMR_AntenatalCourse
 
-    '''<summary>
-    '''txtCounseling control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtCounseling As Global.System.Web.UI.HtmlControls.HtmlTextArea
-
-    '''<summary>
-    '''txtFollowup control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtFollowup As Global.System.Web.UI.HtmlControls.HtmlTextArea
-
-    '''<summary>
-    '''divTherapeutic control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents divTherapeutic As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    '''<summary>
-    '''lblPrevDate control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents lblPrevDate As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    '''<summary>
-    '''spanPrevDate control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents spanPrevDate As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
     <Global.System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtCounseling() As Global.System.Web.UI.HtmlControls.HtmlTextArea
         Dim ctrl As Global.System.Web.UI.HtmlControls.HtmlTextArea = New Global.System.Web.UI.HtmlControls.HtmlTextArea()
