@@ -85,7 +85,7 @@ case "${1:-}" in
     SITE_URL="http://127.0.0.1:$PORT" mono "$PACKAGES/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Tests.dll -parallel none | tee "$RUN/tests.log"
     status=${PIPESTATUS[0]}
     set -e
-    awk -F'[:,]' '/Total:/ { print $4 - $6 - $8 - $10 " passed, " $6 + $8 " failed" }' "$RUN/tests.log" | tail -1
+    awk -F'[:,]' '/Total:/ { print $2 - $4 - $6 - $8 " passed, " $4 + $6 " failed" }' "$RUN/tests.log" | tail -1
     exit "$status"
     ;;
   start)
