@@ -28,6 +28,7 @@ build() {
 
 start_site() {
   RUN=$(mktemp -d)
+  chmod 755 "$RUN"
   cat > "$RUN/nginx.conf" <<CONF
 pid $RUN/nginx.pid;
 error_log $RUN/nginx-error.log;
