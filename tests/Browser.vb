@@ -21,10 +21,10 @@ Public Class Browser
 
     ''' <summary>
     ''' Sets the form field whose name ends with the given suffix (e.g. "$txtfooterdate" or
-    ''' "txtGravida") for the next post.
+    ''' "txtGravida") for the next post; a name that the form lacks (an unticked box) is added.
     ''' </summary>
     Public Sub SetField(ByVal suffix As String, ByVal value As String)
-        changes(FieldName(suffix)) = value
+        changes(If(FormFields().Keys.FirstOrDefault(Function(k) k.EndsWith(suffix, StringComparison.OrdinalIgnoreCase)), suffix)) = value
     End Sub
 
     ''' <summary>
