@@ -148,8 +148,8 @@ Partial Class EMR_AntenatalCourse
                     GenFunction.ConvertToDate(Coursedate, dtEDD_date, "dd/MM/yyyy")
                     Dim results As TimeSpan = dtEDD_EDD.Subtract(dtEDD_date)
                     Dim WDDiff As Double = results.Days
-                    Weeks = CInt(((280 - WDDiff) / 7))
-                    Days = CInt(((276 - WDDiff) Mod 7))
+                    Weeks = CInt(Fix((280 - WDDiff) / 7))
+                    Days = CInt(((280 - WDDiff) Mod 7))
 
                     If Weeks > 40 Then
                         GestAge = "EXLIMIT"

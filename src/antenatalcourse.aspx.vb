@@ -30,6 +30,7 @@ Partial Class EMR_AntenatalCourse
             rptObstetricsRemarks.DataBind()
 
             LoadAntenatalCourse()
+            LoadLabResult()
 
             RunScript("setDatePicker();", False)
 
