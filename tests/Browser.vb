@@ -13,6 +13,15 @@ Public Class Browser
     Private ReadOnly changes As New Dictionary(Of String, String)
     Public Property Html As String
 
+    ''' <summary>
+    ''' A browser on the page of a new patient and doctor, with nothing in the database.
+    ''' </summary>
+    Public Shared Function OpenNew(Optional ByVal extra As String = "") As Browser
+        Dim b As New Browser()
+        b.Open("pt_no=" & NewId("P") & "&VisitNo=V1&DoCode=" & NewId("D") & "&VisitDate=05/02/2026" & extra)
+        Return b
+    End Function
+
     Public Function Open(ByVal query As String) As String
         url = SiteUrl & "/EMR/Antenatalcourse.aspx?" & query
         Html = client.GetStringAsync(url).Result

@@ -3,12 +3,6 @@
 ''' </summary>
 Public Class CourseTests
 
-    Private Shared Function OpenNew(Optional ByVal extra As String = "") As Browser
-        Dim b As New Browser()
-        b.Open("pt_no=" & NewId("P") & "&VisitNo=V1&DoCode=" & NewId("D") & "&VisitDate=05/02/2026" & extra)
-        Return b
-    End Function
-
     Private Shared Sub FillFooter(ByVal b As Browser, ByVal courseDate As String, ByVal returnVisit As String, Optional ByVal bp As String = "")
         b.SetField("$txtfooterdate", courseDate)
         b.SetField("$txtFooterReturnVisit", returnVisit)
@@ -17,7 +11,7 @@ Public Class CourseTests
 
     <Fact>
     Public Sub AddChecksTheDatesThenAddsTheRow()
-        Dim b = OpenNew()
+        Dim b = Browser.OpenNew()
         FillFooter(b, "", "05/03/2026")
         Assert.Contains("ShowError('Warning','Date cannot be blank')", b.Click("rptCourseDetail", "imgAdd"))
         FillFooter(b, "03/25/2026", "05/03/2026")
@@ -35,7 +29,7 @@ Public Class CourseTests
         Assert.Equal({"1", "2"}, b.Values("rptCourseDetail", "hidItemSlno"))
         Assert.Equal("", b.Value("$txtfooterdate"))
 
-        Dim hidden = OpenNew("&HideUrine=Y")
+        Dim hidden = Browser.OpenNew("&HideUrine=Y")
         FillFooter(hidden, "05/02/2026", "")
         hidden.Click("rptCourseDetail", "imgAdd")
         Assert.Equal({"05/02/2026"}, hidden.Values("rptCourseDetail", "hidDate"))
@@ -43,7 +37,7 @@ Public Class CourseTests
 
     <Fact>
     Public Sub EditLoadsTheRowAndTheNextAddUpdatesIt()
-        Dim b = OpenNew()
+        Dim b = Browser.OpenNew()
         FillFooter(b, "05/02/2026", "05/03/2026", "110/70")
         b.Click("rptCourseDetail", "imgAdd")
         FillFooter(b, "06/03/2026", "06/04/2026", "120/80")

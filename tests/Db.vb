@@ -11,17 +11,12 @@ Public Module Db
     End Function
 
     Public Sub Exec(ByVal sql As String, ByVal ParamArray args() As Object)
-        Using conn As New SqliteConnection("Data Source=" & File & ";Default Timeout=30")
-            conn.Open()
-            Using cmd As New SqliteCommand(sql, conn)
-                For i As Integer = 0 To args.Length - 1
-                    cmd.Parameters.AddWithValue("@" & i, args(i))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        Scalar(sql, args)
     End Sub
 
+    ''' <summary>
+    ''' Runs the SQL with the values as @0, @1, ... and returns the first value it selects.
+    ''' </summary>
     Public Function Scalar(ByVal sql As String, ByVal ParamArray args() As Object) As Object
         Using conn As New SqliteConnection("Data Source=" & File & ";Default Timeout=30")
             conn.Open()
@@ -40,6 +35,18 @@ Public Module Db
     Public Function Consult(ByVal visitNo As String, ByVal ptNo As String, ByVal doCode As String, ByVal visitDate As String, Optional ByVal diagnosis As String = "") As Long
         Exec("INSERT INTO OP_CONSULT (OPN_VISITSLNO, PT_NO, DO_CODE, VISITDATE, OPC_DIAGN) VALUES (@0, @1, @2, @3, @4)", visitNo, ptNo, doCode, visitDate, diagnosis)
         Return CLng(Scalar("SELECT MAX(OPN_KEY) FROM OP_CONSULT WHERE PT_NO = @0", ptNo))
+    End Function
+
+    ''' <summary>
+    ''' Two consultations of the patient by the doctor (V1 on 05/01/2026, V2 on 05/02/2026) with
+    ''' chart notes of one course that the first started; returns their keys.
+    ''' </summary>
+    Public Function OneCourse(ByVal ptNo As String, ByVal doCode As String) As Long()
+        Doctor(doCode, NewId("DEP"))
+        Dim first = Consult("V1", ptNo, doCode, "2026-01-05")
+        Dim second = Consult("V2", ptNo, doCode, "2026-02-05")
+        Exec("INSERT INTO EMR_ANTENATAL_NOTES (OPN_KEY, PT_NO, ANN_STARTOPNKEY, ANC_OBSTETRICSCHART) VALUES (@0, @1, @0, 'Y'), (@2, @1, @0, 'Y')", first, ptNo, second)
+        Return {first, second}
     End Function
 
     Public Sub Doctor(ByVal doCode As String, ByVal department As String)

@@ -9,10 +9,7 @@ Public Class PanelTests
     <Fact>
     Public Sub NewCourseAsksFirstThenEmptiesTheListsAndSaveStartsACourseHere()
         Dim pt = NewId("P"), doc = NewId("D")
-        Doctor(doc, NewId("DEP"))
-        Dim first = Consult("V1", pt, doc, "2026-01-05")
-        Dim current = Consult("V2", pt, doc, "2026-02-05")
-        Exec("INSERT INTO EMR_ANTENATAL_NOTES (OPN_KEY, PT_NO, ANN_STARTOPNKEY, ANC_OBSTETRICSCHART) VALUES (@0, @1, @0, 'Y'), (@2, @1, @0, 'Y')", first, pt, current)
+        Dim keys = OneCourse(pt, doc), first = keys(0), current = keys(1)
         Exec("INSERT INTO EMR_ANTENATAL_COURSE (OPN_KEY, AC_SLNO, PT_NO, AC_DATE, AND_RETVISIT) VALUES (@0, 1, @1, '2026-01-05', '2026-02-05')", first, pt)
         Exec("INSERT INTO EMR_OBSTETRIC_REMARKS (OPN_KEY, ORN_SLNO, PT_NO, ORD_DATE) VALUES (@0, 1, @1, '2026-01-05')", first, pt)
         Dim b As New Browser()
@@ -81,10 +78,7 @@ Public Class PanelTests
     <Fact>
     Public Sub ColumnOptionsHideTheirCells()
         Dim pt = NewId("P"), doc = NewId("D")
-        Doctor(doc, NewId("DEP"))
-        Dim first = Consult("V1", pt, doc, "2026-01-05")
-        Dim current = Consult("V2", pt, doc, "2026-02-05")
-        Exec("INSERT INTO EMR_ANTENATAL_NOTES (OPN_KEY, PT_NO, ANN_STARTOPNKEY, ANC_OBSTETRICSCHART) VALUES (@0, @1, @0, 'Y'), (@2, @1, @0, 'Y')", first, pt, current)
+        Dim keys = OneCourse(pt, doc), first = keys(0), current = keys(1)
         Exec("INSERT INTO EMR_ANTENATAL_COURSE (OPN_KEY, AC_SLNO, PT_NO, AC_DATE, AND_RETVISIT) VALUES (@0, 1, @1, '2026-01-05', '2026-02-05')", first, pt)
         Dim query = "pt_no=" & pt & "&VisitNo=V2&DoCode=" & doc & "&VisitDate=05/02/2026"
         Dim cells = Function(extra As String, list As String)

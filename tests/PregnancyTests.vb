@@ -3,12 +3,6 @@
 ''' </summary>
 Public Class PregnancyTests
 
-    Private Shared Function OpenNew() As Browser
-        Dim b As New Browser()
-        b.Open("pt_no=" & NewId("P") & "&VisitNo=V1&DoCode=" & NewId("D") & "&VisitDate=05/02/2026")
-        Return b
-    End Function
-
     Private Shared Function Add(ByVal b As Browser, ByVal year As String, ByVal gender As String, Optional ByVal place As String = "") As String
         b.SetField("$txtfooteryear", year)
         b.SetField("$txtfootergender", gender)
@@ -18,7 +12,7 @@ Public Class PregnancyTests
 
     <Fact>
     Public Sub AddChecksYearAndGenderThenAddsTheRow()
-        Dim b = OpenNew()
+        Dim b = Browser.OpenNew()
         Dim thisYear = Date.Now.Year
         Assert.Contains("ShowError('Warning','Year cannot be blank')", Add(b, "", "F"))
         Assert.Contains("ShowError('Warning','Enter A Valied Year')", Add(b, "202", "F"))
@@ -36,7 +30,7 @@ Public Class PregnancyTests
 
     <Fact>
     Public Sub EditLoadsTheRowAndTheNextAddUpdatesIt()
-        Dim b = OpenNew()
+        Dim b = Browser.OpenNew()
         Add(b, "2019", "M")
         Add(b, "2021", "F")
         b.Click("rptPregDetail", "imgEdit", 1)
@@ -48,7 +42,7 @@ Public Class PregnancyTests
 
     <Fact>
     Public Sub DeleteDropsTheRow()
-        Dim b = OpenNew()
+        Dim b = Browser.OpenNew()
         Add(b, "2017", "M")
         Add(b, "2019", "F")
         Add(b, "2021", "O")

@@ -3,12 +3,6 @@
 ''' </summary>
 Public Class RemarksTests
 
-    Private Shared Function OpenNew() As Browser
-        Dim b As New Browser()
-        b.Open("pt_no=" & NewId("P") & "&VisitNo=V1&DoCode=" & NewId("D") & "&VisitDate=05/02/2026")
-        Return b
-    End Function
-
     Private Shared Function Add(ByVal b As Browser, ByVal remarkDate As String, ByVal bloodGroup As String) As String
         b.SetField("$txtDate", remarkDate)
         b.SetField("$txtBloodGroup", bloodGroup)
@@ -17,7 +11,7 @@ Public Class RemarksTests
 
     <Fact>
     Public Sub AddChecksTheDateThenAddsTheRow()
-        Dim b = OpenNew()
+        Dim b = Browser.OpenNew()
         Assert.Contains("ShowError('Warning','Obstetric Remarks Date cannot be blank')", Add(b, "", "A+"))
         Assert.Contains("ShowError('Warning','Invalid Date ')", Add(b, "2026-02-05", "A+"))
         Assert.Contains("ShowError('Warning','Invalid Date ')", Add(b, "   ", "A+"))
@@ -29,7 +23,7 @@ Public Class RemarksTests
 
     <Fact>
     Public Sub EditLoadsTheRowAndTheNextAddUpdatesIt()
-        Dim b = OpenNew()
+        Dim b = Browser.OpenNew()
         Add(b, "05/02/2026", "A+")
         b.Click("rptObstetricsRemarks", "imgEdit", 0)
         Assert.Equal("A+", b.Value("$txtBloodGroup"))
@@ -40,7 +34,7 @@ Public Class RemarksTests
 
     <Fact>
     Public Sub DeleteDropsTheRow()
-        Dim b = OpenNew()
+        Dim b = Browser.OpenNew()
         Add(b, "05/02/2026", "A+")
         Add(b, "06/02/2026", "B+")
         b.Click("rptObstetricsRemarks", "imgDelete", 0)

@@ -52,10 +52,7 @@ Public Class SaveTests
     <Fact>
     Public Sub RowsOfAnotherConsultationShowNoEditOrDelete()
         Dim pt = NewId("P"), doc = NewId("D")
-        Doctor(doc, NewId("DEP"))
-        Dim first = Consult("V1", pt, doc, "2026-01-05")
-        Dim second = Consult("V2", pt, doc, "2026-02-05")
-        Exec("INSERT INTO EMR_ANTENATAL_NOTES (OPN_KEY, PT_NO, ANN_STARTOPNKEY, ANC_OBSTETRICSCHART) VALUES (@0, @1, @0, 'Y'), (@2, @1, @0, 'Y')", first, pt, second)
+        Dim keys = OneCourse(pt, doc), first = keys(0), second = keys(1)
         For Each k In {first, second}
             Exec("INSERT INTO EMR_ANTENATAL_COURSE (OPN_KEY, AC_SLNO, PT_NO, AC_DATE, AND_RETVISIT) VALUES (@0, @0, @1, (SELECT VISITDATE FROM OP_CONSULT WHERE OPN_KEY = @0), '2026-03-05')", k, pt)
             Exec("INSERT INTO EMR_OBSTETRIC_REMARKS (OPN_KEY, ORN_SLNO, PT_NO, ORD_DATE) VALUES (@0, 1, @1, (SELECT VISITDATE FROM OP_CONSULT WHERE OPN_KEY = @0))", k, pt)
