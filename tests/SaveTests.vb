@@ -10,7 +10,7 @@ Public Class SaveTests
         Doctor(doc, NewId("DEP"))
         Dim key = Consult("V1", pt, doc, "2026-02-05")
         Exec("INSERT INTO EMR_ANTENATAL_NOTES (OPN_KEY, PT_NO, ANN_STARTOPNKEY, GRAVIDA, ANC_OBSTETRICSCHART) VALUES (@0, @1, @0, '1', 'Y')", key, pt)
-        Exec("INSERT INTO EMR_ANTENATAL_COURSE (OPN_KEY, AC_SLNO, PT_NO, AC_DATE, AC_BP, AND_RETVISIT) VALUES (@0, 1, @1, '2026-01-05', '110/70', '2026-02-05')", key, pt)
+        Exec("INSERT INTO EMR_ANTENATAL_COURSE (OPN_KEY, AC_SLNO, PT_NO, AC_DATE, AC_BP, AND_RETVISIT) VALUES (@0, 1, @1, '2026-01-05', '110/70', '2026-02-05'), (@0, 2, @1, '2026-01-20', '115/75', '2026-02-05')", key, pt)
         Dim query = "pt_no=" & pt & "&VisitNo=V1&DoCode=" & doc & "&VisitDate=05/02/2026"
         Dim b As New Browser()
         b.Open(query)
@@ -33,7 +33,7 @@ Public Class SaveTests
         b.SetField("$txtFooterReturnVisit", "05/03/2026")
         b.SetField("$txtfooterBP", "120/80")
         Assert.Contains("ShowError('Info','Data saved successfully')", b.Post("btSave"))
-        Assert.Equal({"120/80"}, b.Values("rptCourseDetail", "hidBP"))
+        Assert.Equal({"115/75", "120/80"}, b.Values("rptCourseDetail", "hidBP"))
 
         Dim again As New Browser()
         again.Open(query)
@@ -42,11 +42,11 @@ Public Class SaveTests
         Assert.Equal("01/02/2026", again.Value("txtTD1"))
         Assert.Equal("on", again.Value("chkNormalDiet"))
         Assert.Equal("Twin pregnancy", again.Value("txtOtherDiagnosis"))
-        Assert.Equal({"05/02/2026"}, again.Values("rptCourseDetail", "hidDate"))
-        Assert.Equal({"05/03/2026"}, again.Values("rptCourseDetail", "hidReturnVisit"))
+        Assert.Equal({"20/01/2026", "05/02/2026"}, again.Values("rptCourseDetail", "hidDate"))
+        Assert.Equal({"05/02/2026", "05/03/2026"}, again.Values("rptCourseDetail", "hidReturnVisit"))
         Assert.Equal({"O-"}, again.Values("rptObstetricsRemarks", "hidBloodGroup"))
         Assert.Equal({"2020"}, again.Values("rptPregDetail", "hidYear"))
-        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM EMR_ANTENATAL_COURSE WHERE PT_NO = @0", pt))
+        Assert.Equal(2L, Scalar("SELECT COUNT(*) FROM EMR_ANTENATAL_COURSE WHERE PT_NO = @0", pt))
     End Sub
 
     <Fact>

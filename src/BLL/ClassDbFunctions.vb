@@ -37,9 +37,11 @@ Public Class ClassDbFunctions
     Public Function GetDataTable(ByVal sql As String, ByVal ParamArray args() As Object) As DataTable
         Using conn As SqliteConnection = OpenConnection()
             Using cmd As SqliteCommand = NewCommand(conn, Nothing, sql, args)
+                ' An adapter fills the rows without the key constraints that a reader's schema would
+                ' add, so rows of a composite key load as they are.
                 Dim dt As New DataTable()
-                Using reader = cmd.ExecuteReader()
-                    dt.Load(reader)
+                Using adapter As New SqliteDataAdapter(cmd)
+                    adapter.Fill(dt)
                 End Using
                 Return dt
             End Using
