@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # The site's two commands (see README.md):
 #   ./run.sh test    install what is missing, build, start the site, run the tests, stop the site
-#   ./run.sh start   build and serve the site on 127.0.0.1 until stopped (Ctrl+C)
+#   ./run.sh start   install what is missing, build and serve the site on 127.0.0.1 until stopped (Ctrl+C)
 set -euo pipefail
 cd "$(dirname "$0")"
 ROOT=$PWD
@@ -90,6 +90,7 @@ case "${1:-}" in
     exit "$status"
     ;;
   start)
+    install
     build
     start_site
     echo "Serving http://127.0.0.1:$PORT/EMR/Antenatalcourse.aspx?pt_no=P1&VisitNo=V1&DoCode=D1&VisitDate=05/02/2026&MenuName=Antenatal%20Course"

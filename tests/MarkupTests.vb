@@ -2,7 +2,8 @@ Imports System.Net.Http
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' The page's literal markup from its string resource: the lists' headings and the head script.
+''' The page's literal markup from its string resource: the lists' headings and the head script;
+''' the scripts and style sheets that the page names are served.
 ''' </summary>
 Public Class MarkupTests
 
@@ -18,7 +19,7 @@ Public Class MarkupTests
         For Each definition In {"function ShowError(title, text)", "function ShowDialog()", "function setDatePicker()", "function numOnly(e)", "function numDotOnly(e)", "Antenatalcourse.aspx/GetGestAge", "function printSummaryDetails()"}
             Assert.Contains(definition, html)
         Next
-        For Each script In Regex.Matches(html, "<script src=""\.\./([^""]+)""").Cast(Of Match)
+        For Each script In Regex.Matches(html, "<(?:script src|link href)=""\.\./([^""]+)""").Cast(Of Match)
             Assert.Equal(Net.HttpStatusCode.OK, New HttpClient().GetAsync(Browser.SiteUrl & "/" & script.Groups(1).Value).Result.StatusCode)
         Next
     End Sub
