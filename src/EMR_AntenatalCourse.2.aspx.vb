@@ -183,7 +183,7 @@ Partial Public Class EMR_AntenatalCourse
                         dt.Clear()
                         For i = 0 To rptCourseDetail.Items.Count - 1
                             'Select particular row
-                            If e.CommandArgument = CType(.Items(i).FindControl("hidItemSlno"), HtmlControls.HtmlInputHidden).Value & CType(rptCourseDetail.Items(i).FindControl("hdnitemOpnkey"), HtmlControls.HtmlInputHidden).Value Then
+                            If e.CommandArgument = CType(.Items(i).FindControl("hidItemSlno"), HtmlControls.HtmlInputHidden).Value & "," & CType(rptCourseDetail.Items(i).FindControl("hdnitemOpnkey"), HtmlControls.HtmlInputHidden).Value Then
                                 With rptCourseDetail.Controls(rptCourseDetail.Controls.Count - 1).Controls(0)
                                     CType(.FindControl("txtfooterdate"), HtmlControls.HtmlInputText).Value = CType(rptCourseDetail.Items(i).FindControl("hidDate"), HtmlControls.HtmlInputHidden).Value
                                     CType(.FindControl("txtfootergestageD"), HtmlControls.HtmlInputText).Value = CType(rptCourseDetail.Items(i).FindControl("hidGestAgeD"), HtmlControls.HtmlInputHidden).Value
@@ -216,11 +216,13 @@ Partial Public Class EMR_AntenatalCourse
                     rptCourseDetail.Controls(rptCourseDetail.Controls.Count - 1).Controls(0).FindControl("txtfooterdate").Focus()
                     RunScript("setDatePicker();")
                 Case "DeleteRow"
+                    ' A row being edited may be the one deleted, so the next AddRow appends.
+                    hidMode.Value = ""
                     With rptCourseDetail
                         dt.Clear()
                         For i = 0 To rptCourseDetail.Items.Count - 1
                             'Do not select the perticular row
-                            If e.CommandArgument <> CType(.Items(i).FindControl("hidItemSlno"), HtmlControls.HtmlInputHidden).Value & CType(.Items(i).FindControl("hdnitemOpnkey"), HtmlControls.HtmlInputHidden).Value Or CType(.Items(i).FindControl("hidSaved"), HtmlControls.HtmlInputHidden).Value = "T" Then
+                            If e.CommandArgument <> CType(.Items(i).FindControl("hidItemSlno"), HtmlControls.HtmlInputHidden).Value & "," & CType(.Items(i).FindControl("hdnitemOpnkey"), HtmlControls.HtmlInputHidden).Value Or CType(.Items(i).FindControl("hidSaved"), HtmlControls.HtmlInputHidden).Value = "T" Then
 
                                 dr = dt.NewRow
                                 slno = slno + 1
@@ -254,7 +256,7 @@ Partial Public Class EMR_AntenatalCourse
                                 ' opn_key matches hidOPNKey or is blank or zero (Val of "" is 0).
                                 ' Otherwise it keeps its previous Removed value, so saved rows
                                 ' under another opn_key cannot be removed here.
-                                If e.CommandArgument = CType(.Items(i).FindControl("hidItemSlno"), HtmlControls.HtmlInputHidden).Value & CType(.Items(i).FindControl("hdnitemOpnkey"), HtmlControls.HtmlInputHidden).Value And CType(.Items(i).FindControl("hidSaved"), HtmlControls.HtmlInputHidden).Value = "T" And (Val(CType(.Items(i).FindControl("hdnitemOpnkey"), HtmlControls.HtmlInputHidden).Value) = Val(hidOPNKey.Value) Or Val(CType(.Items(i).FindControl("hdnitemOpnkey"), HtmlControls.HtmlInputHidden).Value) = 0) Then
+                                If e.CommandArgument = CType(.Items(i).FindControl("hidItemSlno"), HtmlControls.HtmlInputHidden).Value & "," & CType(.Items(i).FindControl("hdnitemOpnkey"), HtmlControls.HtmlInputHidden).Value And CType(.Items(i).FindControl("hidSaved"), HtmlControls.HtmlInputHidden).Value = "T" And (Val(CType(.Items(i).FindControl("hdnitemOpnkey"), HtmlControls.HtmlInputHidden).Value) = Val(hidOPNKey.Value) Or Val(CType(.Items(i).FindControl("hdnitemOpnkey"), HtmlControls.HtmlInputHidden).Value) = 0) Then
                                     dr.Item("Removed") = "T"
                                 Else
                                     dr.Item("Removed") = CType(.Items(i).FindControl("hidRemoved"), HtmlControls.HtmlInputHidden).Value

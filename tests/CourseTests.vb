@@ -51,6 +51,12 @@ Public Class CourseTests
 
         Assert.Equal({"100/60", "120/80"}, b.Values("rptCourseDetail", "hidBP"))
         Assert.Equal({"05/02/2026", "06/03/2026"}, b.Values("rptCourseDetail", "hidDate"))
+
+        b.Click("rptCourseDetail", "imgEdit", 1)
+        b.Click("rptCourseDetail", "imgDelete", 1)
+        FillFooter(b, "07/03/2026", "07/04/2026", "130/85")
+        b.Click("rptCourseDetail", "imgAdd")
+        Assert.Equal({"100/60", "130/85"}, b.Values("rptCourseDetail", "hidBP"))
     End Sub
 
     <Fact>

@@ -229,10 +229,11 @@ Partial Public Class emr_antenatalcourse_aspx
         ' differently per user setting. For example, 72.5 becomes "72,5" where a comma is the
         ' decimal separator.
         literal.SetDataBoundString(0, HttpUtility.HtmlEncode(Convert.ToString(container.DataItem("AC_DATE"), CultureInfo.CurrentCulture)))
-        ' Val reads only the leading number, so "0", "0.0" and non-numeric text all give 0 and
-        ' show an empty cell, while "72.5" shows as is. The hidWeight field still holds the raw
-        ' value, zero included. IIf evaluates both branches, so AC_WEIGHT is read twice.
-        literal.SetDataBoundString(1, HttpUtility.HtmlEncode(Convert.ToString(IIf(Val(container.DataItem("AC_WEIGHT")) = 0, "", container.DataItem("AC_WEIGHT")), CultureInfo.CurrentCulture)))
+        ' Val reads only the leading number of the text, so "0", "0.0", a null weight and
+        ' non-numeric text all give 0 and show an empty cell, while "72.5" shows as is. The
+        ' hidWeight field still holds the raw value, zero included. IIf evaluates both
+        ' branches, so AC_WEIGHT is read twice.
+        literal.SetDataBoundString(1, HttpUtility.HtmlEncode(Convert.ToString(IIf(Val(container.DataItem("AC_WEIGHT").ToString()) = 0, "", container.DataItem("AC_WEIGHT")), CultureInfo.CurrentCulture)))
         literal.SetDataBoundString(2, HttpUtility.HtmlEncode(Convert.ToString(container.DataItem("AC_BP"), CultureInfo.CurrentCulture)))
         literal.SetDataBoundString(3, HttpUtility.HtmlEncode(Convert.ToString(container.DataItem("ACC_COMPLAINTS").ToString(), CultureInfo.CurrentCulture)))
     End Sub

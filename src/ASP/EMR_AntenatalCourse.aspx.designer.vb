@@ -212,7 +212,7 @@ Partial Public Class emr_antenatalcourse_aspx
     Public Sub __DataBinding__control95(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim dataBindingExpressionBuilderTarget As System.Web.UI.WebControls.ImageButton = CType(sender, System.Web.UI.WebControls.ImageButton)
         Dim Container As System.Web.UI.WebControls.RepeaterItem = CType(dataBindingExpressionBuilderTarget.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
-        dataBindingExpressionBuilderTarget.CommandArgument = System.Convert.ToString(Container.DataItem("AC_SLNO") & Container.DataItem("OPN_KEY"), System.Globalization.CultureInfo.CurrentCulture)
+        dataBindingExpressionBuilderTarget.CommandArgument = System.Convert.ToString(Container.DataItem("AC_SLNO") & "," & Container.DataItem("OPN_KEY"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
     '''<summary>
@@ -239,7 +239,7 @@ Partial Public Class emr_antenatalcourse_aspx
     Public Sub __DataBinding__control96(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim dataBindingExpressionBuilderTarget As System.Web.UI.WebControls.ImageButton = CType(sender, System.Web.UI.WebControls.ImageButton)
         Dim Container As System.Web.UI.WebControls.RepeaterItem = CType(dataBindingExpressionBuilderTarget.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
-        dataBindingExpressionBuilderTarget.CommandArgument = System.Convert.ToString(Container.DataItem("AC_SLNO") & Container.DataItem("OPN_KEY"), System.Globalization.CultureInfo.CurrentCulture)
+        dataBindingExpressionBuilderTarget.CommandArgument = System.Convert.ToString(Container.DataItem("AC_SLNO") & "," & Container.DataItem("OPN_KEY"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
     '''<summary>

@@ -76,7 +76,7 @@ Namespace Cylaza.Sysatro.CAS.Core
     End Class
 
     Public Class AntenatalBLL
-        Private Const CourseColumns As String = "c.AC_SLNO, c.OPN_KEY, strftime('%d/%m/%Y', c.AC_DATE) AS AC_DATE, c.AC_GESTAGE, c.AC_GESTAGEU, c.AC_FUNDALHT, c.AC_BP, c.AC_URINESUG, c.AC_HB, c.AC_PRESENTN, c.AC_FH, c.ACC_LIQUORSTATE, c.AC_ODEMAFT, strftime('%d/%m/%Y', c.AND_RETVISIT) AS AND_RETVISIT, c.AC_SIGN, c.AC_HRISK, IFNULL(c.AC_WEIGHT, '') AS AC_WEIGHT, c.AC_COMM, c.ACC_COMPLAINTS, 'T' AS Saved, 'F' AS Removed"
+        Private Const CourseColumns As String = "c.AC_SLNO, c.OPN_KEY, strftime('%d/%m/%Y', c.AC_DATE) AS AC_DATE, c.AC_GESTAGE, c.AC_GESTAGEU, c.AC_FUNDALHT, c.AC_BP, c.AC_URINESUG, c.AC_HB, c.AC_PRESENTN, c.AC_FH, c.ACC_LIQUORSTATE, c.AC_ODEMAFT, strftime('%d/%m/%Y', c.AND_RETVISIT) AS AND_RETVISIT, c.AC_SIGN, c.AC_HRISK, c.AC_WEIGHT, c.AC_COMM, c.ACC_COMPLAINTS, 'T' AS Saved, 'F' AS Removed"
         Private Const InCourse As String = " AND c.OPN_KEY IN (SELECT OPN_KEY FROM EMR_ANTENATAL_NOTES WHERE ANN_STARTOPNKEY = @s)"
 
         ''' <summary>
