@@ -370,8 +370,9 @@ Partial Class EMR_AntenatalCourse
                             obj_AntenatalDTO.lstPrevPreg.Add(ObjAntenatalOeditP)
                         Next
                     End With
-                    If obj_AntenatalObj.SavePrevPregnancies(opDto, obj_AntenatalDTO) Then
-
+                    If Not obj_AntenatalObj.SavePrevPregnancies(opDto, obj_AntenatalDTO) Then
+                        Me.RunScript("ShowError('Error','Failed to save previous pregnancy details');", False)
+                        Exit Sub
                     End If
 
                 End If
@@ -384,6 +385,7 @@ Partial Class EMR_AntenatalCourse
             Me.RunScript("setDatePicker();", False)
         Catch ex As Exception
             objGen.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod.Name & " , " & "Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            Me.RunScript("ShowError('Error','Failed to save details');", False)
         End Try
     End Sub
 

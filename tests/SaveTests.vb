@@ -1,6 +1,6 @@
 ''' <summary>
-''' Save stores the chart, the course rows, the remarks and the previous pregnancies; rows of
-''' another consultation are shown without edit and delete.
+''' Save stores the chart, the course rows, the remarks and the previous pregnancies, or says it
+''' failed; rows of another consultation are shown without edit and delete.
 ''' </summary>
 Public Class SaveTests
 
@@ -19,6 +19,9 @@ Public Class SaveTests
         Assert.Contains("ShowError('Warning','Date cannot be blank')", b.Post("btSave"))
         Assert.DoesNotContain("Data saved successfully", b.Html)
         b.SetField("$txtfooterBP", "")
+        b.SetField("txtlivebirth", "2a")
+        Assert.Contains("ShowError('Error','Failed to save details')", b.Post("btSave"))
+        b.SetField("txtlivebirth", "")
 
         b.Click("rptCourseDetail", "imgDelete", 0)
         b.SetField("txtGravida", "4")
@@ -47,6 +50,22 @@ Public Class SaveTests
         Assert.Equal({"O-"}, again.Values("rptObstetricsRemarks", "hidBloodGroup"))
         Assert.Equal({"2020"}, again.Values("rptPregDetail", "hidYear"))
         Assert.Equal(2L, Scalar("SELECT COUNT(*) FROM EMR_ANTENATAL_COURSE WHERE PT_NO = @0", pt))
+    End Sub
+
+    <Fact>
+    Public Sub SaveTellsWhenThePreviousPregnanciesAreNotStored()
+        Exec("CREATE TRIGGER IF NOT EXISTS refuse_pregnancy BEFORE INSERT ON EMR_PREV_PREGNANCY WHEN NEW.PP_COMMENTS = 'refused' BEGIN SELECT RAISE(ABORT, 'refused'); END")
+        Try
+            Dim b = Browser.OpenNew()
+            b.SetField("$txtfooteryear", "2020")
+            b.SetField("$txtfootercomments", "refused")
+            b.Click("rptPregDetail", "imgAdd")
+            Assert.Contains("ShowError('Error','Failed to save previous pregnancy details')", b.Post("btSave"))
+            Assert.DoesNotContain("Data saved successfully", b.Html)
+            Assert.Equal({"2020"}, b.Values("rptPregDetail", "hidYear"))
+        Finally
+            Exec("DROP TRIGGER refuse_pregnancy")
+        End Try
     End Sub
 
     <Fact>
