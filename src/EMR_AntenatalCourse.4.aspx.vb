@@ -274,7 +274,7 @@ Partial Class EMR_AntenatalCourse
                                         stbLabResult.Append("<td class='TableData' style='padding-left: 2px;background-color: #ccc;font-weight: bold;padding-top: 3px;' >" & objDb.GetDateString(CDate(drow("bmd_date")), "dd/MM/yyyy hh:mm:ss tt") & "</td>")
                                         For i1 As Integer = 0 To sarr.Length - 1 Step 1
                                             If dtdata1.Select("tsc_pdcodesub='" & sarr(i1) & "' and billdatetime='" & drow("billdatetime") & "'", "bmd_date DESC").Length > 0 Then
-                                                For Each drow1 As DataRow In dtdata1.Select("tsc_pdcodesub='" & sarr(i1) & "'", "bmd_date DESC")
+                                                For Each drow1 As DataRow In dtdata1.Select("tsc_pdcodesub='" & sarr(i1) & "' and billdatetime='" & drow("billdatetime") & "'", "bmd_date DESC")
                                                     If IsDBNull(drow1("TSC_RESULT")) = False And drow1("TSC_RESULT").ToString.Trim <> "" Then
                                                         stbLabResult.Append("<td  class='TableData FB' style='padding-top: 3px;text-align: center;'>" & Symbooll & "" & HttpUtility.HtmlEncode(Convert.ToString(drow1("TSC_RESULT"))) & " " & HttpUtility.HtmlEncode(Convert.ToString(IIf(IsDBNull(drow1("tsc_resultsymbol")), "", drow1("tsc_resultsymbol")))) & "</td>")
                                                     ElseIf IsDBNull(drow1("TSN_RESULT")) = False And drow1("TSN_RESULT").ToString.Trim <> "" Then

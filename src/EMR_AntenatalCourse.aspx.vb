@@ -612,8 +612,8 @@ Partial Class EMR_AntenatalCourse
                 ' Compute returns the largest ANN_STARTOPNKEY over every antenatal note of the
                 ' patient, not just the chart row read above, so this replaces the start key used
                 ' for the course and remarks lists. If every row holds null, Compute returns
-                ' DBNull, the Integer conversion throws, and the Catch below handles it.
-                intMaxStartNum = dtANCourse.Compute("max(ANN_STARTOPNKEY)", "")
+                ' DBNull, which Val reads as 0.
+                intMaxStartNum = Val(dtANCourse.Compute("max(ANN_STARTOPNKEY)", "").ToString())
                 hidStartOPNKey.Value = intMaxStartNum
                 ' The earliest ACDATE among the details of the latest course is shown as the start
                 ' date of the last antenatal course.

@@ -58,7 +58,7 @@ Public Class PanelTests
         Consult("V0", pt, doc, "2026-01-05")
         Consult("V1", pt, doc, "2026-02-05")
         Exec("INSERT INTO LAB_PANEL (DO_CODE, TSC_PDCODESUB, TSN_COL_NAME, TSC_POS) VALUES (@0, 'HB', 'Haemoglobin', 2), (@0, 'TSH', 'Thyroid TSH', 1)", doc)
-        Exec("INSERT INTO LAB_RESULT (PT_NO, TSC_PDCODESUB, BMD_DATE, BILLDATETIME, TSN_RESULT, TSN_FROM_NORM, TSN_TO_NORM, TSC_RESULTSYMBOL) VALUES (@0, 'HB', '2026-01-20 09:30:00', 'B1', 9.5, 11, 15, 'g/dL'), (@0, 'HB', '2025-12-20 09:30:00', 'B0', 7.25, 11, 15, 'g/dL')", pt)
+        Exec("INSERT INTO LAB_RESULT (PT_NO, TSC_PDCODESUB, BMD_DATE, BILLDATETIME, TSN_RESULT, TSN_FROM_NORM, TSN_TO_NORM, TSC_RESULTSYMBOL) VALUES (@0, 'HB', '2026-01-20 09:30:00', 'B1', 9.5, 11, 15, 'g/dL'), (@0, 'HB', '2026-01-28 10:00:00', 'B2', 12.5, 11, 15, 'g/dL'), (@0, 'HB', '2025-12-20 09:30:00', 'B0', 7.25, 11, 15, 'g/dL')", pt)
         Dim panel = Function(doctor As String, visitDate As String)
                         Dim html = New Browser().Open("pt_no=" & pt & "&VisitNo=V1&DoCode=" & doctor & "&VisitDate=" & visitDate)
                         Return Regex.Match(html, "<div id=""divLbRslists"">(.*?)</div>\s*</div>", RegexOptions.Singleline).Groups(1).Value
@@ -69,6 +69,7 @@ Public Class PanelTests
         Assert.Contains("20/01/2026 09:30:00 AM", results)
         Assert.Contains("<span style='color:red'>9.5  g/dL</span>", results)
         Assert.DoesNotContain("7.25", results)
+        Assert.Equal(2, Regex.Matches(results, "g/dL").Count)
 
         Assert.Contains("No Remarks found.", panel(doc, "10/01/2026"))
         Assert.Contains("<b>Thyroid TSH</b>", panel(doc, "10/01/2026"))
