@@ -70,17 +70,18 @@ Partial Class EMR_AntenatalCourse
                     RunScript("ShowError('Warning','Enter A Valied Year');", False)
                     GoTo LastHere
                 End If
-                ' Both sides are strings, so this compares text. The earlier length check means
-                ' valid input is at least four characters long.
-                If DirectCast(ctrTemp.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value > currentYear Then
+                ' Val reads the year's leading number, so this compares numbers: "10000" and
+                ' " 2030" are later than the current year. Text that is no number is left to the
+                ' check below.
+                If Val(DirectCast(ctrTemp.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value) > CDbl(currentYear) Then
                     RunScript("ShowError('Warning','Year Must Be Less Than Current Year');", False)
                     DirectCast(ctrTemp.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Focus()
                     GoTo LastHere
                 End If
 
-                ' CDbl throws on input that is not numeric. Years more than 150 before the current
-                ' year are rejected.
-                If CDbl(CDbl(DirectCast(ctrTemp.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value)) < (CDbl(currentYear) - 150) Then
+                ' Input that is not numeric, and years more than 150 before the current year, are
+                ' rejected.
+                If Not IsNumeric(DirectCast(ctrTemp.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value) OrElse CDbl(CDbl(DirectCast(ctrTemp.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value)) < (CDbl(currentYear) - 150) Then
                     RunScript("ShowError('Warning','Enter A Valied Year');", False)
                     DirectCast(ctrTemp.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Focus()
                     GoTo LastHere

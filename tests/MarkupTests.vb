@@ -16,6 +16,7 @@ Public Class MarkupTests
         For Each heading In {"Year", "Sex (M/F/O/T)", "Birth Weight (kg)", "Current Status", "Weight", "Complaints", "G.A(D)", "G.A(U)", "Fundal ht.", "FHS", "Odemaft.", "Presentation", "Urine Sug/Pro", "Hb", "Liquor status", "Return Visit", "Signature", "High    Risk", "Blood Group", "Haemoglobin", "HBsAg", "VDRL", "HbA1c", "PPBS"}
             Assert.Contains(heading, headings)
         Next
+        Assert.Contains("<label for=""chkHighProtein"">High Protein Diet</label>", html)
         For Each definition In {"function ShowError(title, text)", "function ShowDialog()", "function setDatePicker()", "function numOnly(e)", "function numDotOnly(e)", "Antenatalcourse.aspx/GetGestAge", "function printSummaryDetails()"}
             Assert.Contains(definition, html)
         Next

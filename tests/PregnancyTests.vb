@@ -18,6 +18,7 @@ Public Class PregnancyTests
         Assert.Contains("ShowError('Warning','Enter A Valied Year')", Add(b, "202", "F"))
         Assert.Contains("ShowError('Warning','Year Must Be Less Than Current Year')", Add(b, (thisYear + 1).ToString(), "F"))
         Assert.Contains("ShowError('Warning','Enter A Valied Year')", Add(b, (thisYear - 151).ToString(), "F"))
+        Assert.Contains("ShowError('Warning','Enter A Valied Year')", Add(b, "1a99", "F"))
         Assert.Contains("ShowError('Warning','Enter A Valied Gender')", Add(b, "2020", "X"))
         Assert.Empty(b.Values("rptPregDetail", "hidYear"))
 

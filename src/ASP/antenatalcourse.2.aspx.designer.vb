@@ -67,7 +67,7 @@ Partial Public Class emr_antenatalcourse_aspx
         parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(" <label for=""chlLowCholestrol"">Low Cholestrol</label></td>                                            " & vbCrLf & "                        <td style=""width:10%;"">"))
         highProtein = __BuildControlchkHighProtein()
         parser.AddParsedSubObject(highProtein)
-        parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(" <label for=""chlLowCholestrol"">High Protein Diet</label></td> " & vbCrLf & "                    </tr>" & vbCrLf & "                     <tr>" & vbCrLf & "                        <td>Counseling</td>" & vbCrLf & "                        <td colspan=""7"">"))
+        parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(" <label for=""chkHighProtein"">High Protein Diet</label></td> " & vbCrLf & "                    </tr>" & vbCrLf & "                     <tr>" & vbCrLf & "                        <td>Counseling</td>" & vbCrLf & "                        <td colspan=""7"">"))
         counseling = __BuildControltxtCounseling()
         parser.AddParsedSubObject(counseling)
         parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl("</td>" & vbCrLf & "                    </tr>" & vbCrLf & "                     <tr>" & vbCrLf & "                        <td>Review/Follow up</td>" & vbCrLf & "                        <td colspan=""7"">"))
