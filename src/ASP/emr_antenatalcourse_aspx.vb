@@ -1,553 +1,470 @@
+Imports System.Globalization
+Imports System.Web
 Imports System.Web.UI
 Imports System.Web.UI.HtmlControls
 Imports System.Web.UI.WebControls
 
 Namespace ASP
-
     Partial Public Class emr_antenatalcourse_aspx
         Inherits Global.EMR_AntenatalCourse
 
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control109() As HtmlTableCell
-            Dim cell As New HtmlTableCell("td")
-            ' Setting TemplateControl ties the cell to this page, so relative paths and resources
-            ' resolve against the page.
-            cell.TemplateControl = Me
-            CType(cell, IAttributeAccessor).SetAttribute("style", "width: 4%;")
-            cell.ID = "tdfooterOdema"
-            Dim input As HtmlInputText
-            Dim parser As IParserAccessor = cell
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        "))
-            ' The whitespace literals around the input only shape the rendered markup and have no
-            ' effect on behaviour.
-            input = __BuildControl__control110()
-            parser.AddParsedSubObject(input)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-            Return cell
-        End Function
+        Private Shared __initialized As Boolean
+        Private Shared __stringResource As Object
+        Private Shared __fileDependencies As Object
 
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control113() As ListItem
-            Dim item As New ListItem()
-            ' No Text is set, so the option shows the Value, which is empty, and renders as a
-            ' blank entry.
-            item.Value = ""
-            Return item
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control114() As ListItem
-            Dim item As New ListItem()
-            item.Value = "CEPHALIC"
-            item.Text = "CEPHALIC"
-            Return item
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control115() As ListItem
-            Dim item As New ListItem()
-            item.Value = "VERTEX"
-            item.Text = "VERTEX"
-            Return item
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control116() As ListItem
-            Dim item As New ListItem()
-            item.Value = "BREECH"
-            item.Text = "BREECH"
-            Return item
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control117() As ListItem
-            Dim item As New ListItem()
-            item.Value = "OBLIQUE"
-            item.Text = "OBLIQUE"
-            Return item
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control118() As ListItem
-            Dim item As New ListItem()
-            item.Value = "TRANSVERSE"
-            item.Text = "TRANSVERSE"
-            Return item
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Sub __BuildControl__control112(ByVal __ctrl As ListItemCollection)
-            Dim item1 As ListItem = __BuildControl__control113()
-            __ctrl.Add(item1)
-            Dim item2 As ListItem = __BuildControl__control114()
-            __ctrl.Add(item2)
-            Dim item3 As ListItem = __BuildControl__control115()
-            __ctrl.Add(item3)
-            Dim item4 As ListItem = __BuildControl__control116()
-            __ctrl.Add(item4)
-            Dim item5 As ListItem = __BuildControl__control117()
-            __ctrl.Add(item5)
-            Dim item6 As ListItem = __BuildControl__control118()
-            __ctrl.Add(item6)
+        <DebuggerNonUserCode()> _
+        Public Sub New()
+            MyBase.New()
+            Me.AppRelativeVirtualPath = "~/EMR/Antenatalcourse.aspx"
+            If Not __initialized Then
+                __stringResource = Me.ReadStringResource()
+                Dim dependencies(1) As String
+                dependencies(0) = "~/EMR/Antenatalcourse.aspx"
+                dependencies(1) = "~/EMR/AntenatalCourse.aspx.vb"
+                __fileDependencies = Me.GetWrappedFileDependencies(dependencies)
+                __initialized = True
+            End If
         End Sub
 
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control111() As DropDownList
-            Dim dropDown As New DropDownList()
-            dropDown.TemplateControl = Me
-            dropDown.ApplyStyleSheetSkin(Me)
-            dropDown.ID = "ddlPresentation"
-            dropDown.Width = New Unit(90.0R, UnitType.Percentage)
-            ' The clsclear class is shared by every footer entry control. Anything that clears the
-            ' row by class relies on it being present.
-            CType(dropDown, IAttributeAccessor).SetAttribute("class", "clsclear")
-            ' The options are added before the list is placed in the page tree. They are therefore
-            ' rebuilt on every request rather than restored from view state, so editing this list
-            ' changes the choices on the next request.
-            __BuildControl__control112(dropDown.Items)
-            Return dropDown
+        Protected Overrides ReadOnly Property SupportAutoEvents As Boolean
+            Get
+                Return False
+            End Get
+        End Property
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControl__control3() As HtmlMeta
+            Dim ctrl As New HtmlMeta()
+            CType(ctrl, IAttributeAccessor).SetAttribute("http-equiv", "Content-Type")
+            ctrl.Content = "text/html; charset=utf-8"
+            Return ctrl
         End Function
 
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control122() As ListItem
-            Dim item As New ListItem()
-            item.Value = "NIL"
-            item.Text = "NIL"
-            Return item
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControl__control4() As HtmlTitle
+            Dim ctrl As New HtmlTitle()
+            Dim parser As IParserAccessor = ctrl
+            parser.AddParsedSubObject(New LiteralControl("Antenatal Course"))
+            Return ctrl
         End Function
 
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control123() As ListItem
-            Dim item As New ListItem()
-            item.Value = "+"
-            item.Text = "+"
-            Return item
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControl__control5() As HtmlLink
+            Dim ctrl As New HtmlLink()
+            ctrl.Href = "../css/EMRStyle.css"
+            CType(ctrl, IAttributeAccessor).SetAttribute("rel", "stylesheet")
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "text/css")
+            Return ctrl
         End Function
 
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control124() As ListItem
-            Dim item As New ListItem()
-            item.Value = "++"
-            item.Text = "++"
-            Return item
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControl__control6() As HtmlLink
+            Dim ctrl As New HtmlLink()
+            ctrl.Href = "../css/EMRPatientRecord.css"
+            CType(ctrl, IAttributeAccessor).SetAttribute("rel", "stylesheet")
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "text/css")
+            Return ctrl
         End Function
 
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control125() As ListItem
-            Dim item As New ListItem()
-            item.Value = "+++"
-            item.Text = "+++"
-            Return item
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControl__control7() As HtmlLink
+            Dim ctrl As New HtmlLink()
+            ctrl.Href = "../CSS/NSStyle.css"
+            CType(ctrl, IAttributeAccessor).SetAttribute("rel", "stylesheet")
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "text/css")
+            Return ctrl
         End Function
 
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control126() As ListItem
-            Dim item As New ListItem()
-            item.Value = "++++"
-            item.Text = "++++"
-            Return item
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControl__control8() As HtmlLink
+            Dim ctrl As New HtmlLink()
+            ctrl.Href = "../jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css"
+            CType(ctrl, IAttributeAccessor).SetAttribute("rel", "stylesheet")
+            Return ctrl
         End Function
 
-        <DebuggerNonUserCode()>
-        Private Sub __BuildControl__control121(ByVal __ctrl As ListItemCollection)
-            ' NIL comes first, so urine sugar defaults to NIL rather than blank. The options then
-            ' go up from one to four plus signs.
-            Dim item1 As ListItem = __BuildControl__control122()
-            __ctrl.Add(item1)
-            Dim item2 As ListItem = __BuildControl__control123()
-            __ctrl.Add(item2)
-            Dim item3 As ListItem = __BuildControl__control124()
-            __ctrl.Add(item3)
-            Dim item4 As ListItem = __BuildControl__control125()
-            __ctrl.Add(item4)
-            Dim item5 As ListItem = __BuildControl__control126()
-            __ctrl.Add(item5)
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControl__control9() As HtmlLink
+            Dim ctrl As New HtmlLink()
+            ctrl.Href = "../css/EMRPatientRecord.css"
+            CType(ctrl, IAttributeAccessor).SetAttribute("rel", "stylesheet")
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "text/css")
+            Return ctrl
+        End Function
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControl__control2() As HtmlHead
+            Dim ctrl As New HtmlHead("head")
+            Dim meta As HtmlMeta = __BuildControl__control3()
+            Dim title As HtmlTitle
+            Dim link1, link2, link3, link4, link5 As HtmlLink
+            Dim parser As IParserAccessor = ctrl
+            parser.AddParsedSubObject(meta)
+            title = __BuildControl__control4()
+            parser.AddParsedSubObject(title)
+            link1 = __BuildControl__control5()
+            parser.AddParsedSubObject(link1)
+            link2 = __BuildControl__control6()
+            parser.AddParsedSubObject(link2)
+            link3 = __BuildControl__control7()
+            parser.AddParsedSubObject(link3)
+            link4 = __BuildControl__control8()
+            parser.AddParsedSubObject(link4)
+            link5 = __BuildControl__control9()
+            parser.AddParsedSubObject(link5)
+            ctrl.SetRenderMethodDelegate(New RenderMethod(AddressOf __Render__control2))
+            Return ctrl
+        End Function
+
+        Private Sub __Render__control2(ByVal __w As HtmlTextWriter, ByVal parameterContainer As Control)
+            parameterContainer.Controls(0).RenderControl(__w)
+            parameterContainer.Controls(1).RenderControl(__w)
+            parameterContainer.Controls(2).RenderControl(__w)
+            parameterContainer.Controls(3).RenderControl(__w)
+            parameterContainer.Controls(4).RenderControl(__w)
+            parameterContainer.Controls(5).RenderControl(__w)
+            parameterContainer.Controls(6).RenderControl(__w)
+            Me.WriteUTF8ResourceString(__w, 0, 1272, True)
+            __w.Write(HttpUtility.JavaScriptStringEncode(Request("HideUrine")))
+            Me.WriteUTF8ResourceString(__w, 1272, 3610, True)
+            __w.Write(HttpUtility.JavaScriptStringEncode(Request("HideUrine")))
+            Me.WriteUTF8ResourceString(__w, 4882, 1219, True)
+            __w.Write(HttpUtility.JavaScriptStringEncode(Request("HideUrine")))
+            Me.WriteUTF8ResourceString(__w, 6101, 742, True)
+            __w.Write(HttpUtility.JavaScriptStringEncode(Request("VisitNo")))
+            __w.Write("';" & vbCrLf & "                var docode = '")
+            __w.Write(HttpUtility.JavaScriptStringEncode(Request("DoCode")))
+            __w.Write("';" & vbCrLf & "                var opnKey = $(""#hidOPNKey"").val();" & vbCrLf & "                window.parent.$(""#divTreatmentprint"").show();" & vbCrLf & "                window.parent.$(""#divTreatmentprint"").attr('src', ""PrintPreview.aspx?Page=ANTENATALSUMMARY&PT_NO="" + '")
+            __w.Write(HttpUtility.JavaScriptStringEncode(Request("PT_NO")))
+            __w.Write("' + '&OPN_KEY=' + opnKey + ""&DoCode="" + '")
+            __w.Write(HttpUtility.JavaScriptStringEncode(Request("DoCode")))
+            Me.WriteUTF8ResourceString(__w, 6843, 9810, True)
+            __w.Write(HttpUtility.JavaScriptStringEncode(Request("Pt_No")))
+            Me.WriteUTF8ResourceString(__w, 16653, 2289, True)
         End Sub
 
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control120() As DropDownList
-            Dim dropDown As New DropDownList()
-            dropDown.ApplyStyleSheetSkin(Me)
-            dropDown.ID = "ddlFooterUrineSugar"
-            dropDown.Width = New Unit(100.0R, UnitType.Percentage)
-            CType(dropDown, IAttributeAccessor).SetAttribute("class", "clsclear")
-            __BuildControl__control121(dropDown.Items)
-            Return dropDown
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControlScriptManager1() As ScriptManager
+            Dim ctrl As New ScriptManager()
+            ScriptManager1 = ctrl
+            ctrl.ID = "ScriptManager1"
+            Return ctrl
         End Function
 
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control119() As HtmlTableCell
-            Dim cell As New HtmlTableCell("td")
-            cell.TemplateControl = Me
-            CType(cell, IAttributeAccessor).SetAttribute("style", "width: 3%;")
-            cell.ID = "tdUrineSug"
-            Dim dropDown As DropDownList
-            Dim parser As IParserAccessor = cell
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        "))
-            dropDown = __BuildControl__control120()
-            parser.AddParsedSubObject(dropDown)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-            Return cell
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control127() As HtmlInputText
-            Dim input As New HtmlInputText()
-            input.TemplateControl = Me
-            CType(input, IAttributeAccessor).SetAttribute("type", "text")
-            input.ID = "txtfooterHb"
-            CType(input, IAttributeAccessor).SetAttribute("style", "width:  80%;")
-            CType(input, IAttributeAccessor).SetAttribute("class", "clsclear")
-            ' MaxLength renders as the maxlength attribute, so the browser stops typing at 10
-            ' characters. Haemoglobin values longer than that cannot be entered here.
-            input.MaxLength = 10
-            Return input
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control129() As HtmlInputText
-            Dim input As New HtmlInputText()
-            CType(input, IAttributeAccessor).SetAttribute("type", "text")
-            input.ID = "txtfooterLiquorstatus"
-            CType(input, IAttributeAccessor).SetAttribute("style", "width:  80%;")
-            CType(input, IAttributeAccessor).SetAttribute("class", "clsclear")
-            input.MaxLength = 10
-            Return input
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control128() As HtmlTableCell
-            Dim cell As New HtmlTableCell("td")
-            cell.TemplateControl = Me
-            CType(cell, IAttributeAccessor).SetAttribute("style", "width: 8%;")
-            CType(cell, IAttributeAccessor).SetAttribute("class", "clsLessdata")
-            cell.ID = "tdfooterLiqstatus"
-            Dim input As HtmlInputText
-            Dim parser As IParserAccessor = cell
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        "))
-            input = __BuildControl__control129()
-            parser.AddParsedSubObject(input)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-            Return cell
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control130() As HtmlInputText
-            Dim input As New HtmlInputText()
-            input.TemplateControl = Me
-            CType(input, IAttributeAccessor).SetAttribute("type", "text")
-            input.ID = "txtFooterReturnVisit"
-            CType(input, IAttributeAccessor).SetAttribute("style", "width:  80%;")
-            ' This is the only footer text box without a MaxLength. It carries its date and
-            ' required-field markers only as CSS class names, so those exact names must stay as
-            ' they are for anything that selects on them.
-            CType(input, IAttributeAccessor).SetAttribute("class", "datepick clsclear Mandatory")
-            Return input
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control132() As HtmlInputText
-            Dim input As New HtmlInputText()
-            CType(input, IAttributeAccessor).SetAttribute("type", "text")
-            input.ID = "txtfooterSignature"
-            CType(input, IAttributeAccessor).SetAttribute("style", "width:  80%;")
-            CType(input, IAttributeAccessor).SetAttribute("class", "clsclear")
-            input.MaxLength = 10
-            Return input
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control131() As HtmlTableCell
-            Dim cell As New HtmlTableCell("td")
-            cell.TemplateControl = Me
-            CType(cell, IAttributeAccessor).SetAttribute("style", "width: 3%;")
-            CType(cell, IAttributeAccessor).SetAttribute("class", "clsLessdata")
-            cell.ID = "tdfooterSignature"
-            Dim input As HtmlInputText
-            Dim parser As IParserAccessor = cell
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        "))
-            input = __BuildControl__control132()
-            parser.AddParsedSubObject(input)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-            Return cell
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control134() As HtmlInputText
-            Dim input As New HtmlInputText()
-            CType(input, IAttributeAccessor).SetAttribute("type", "text")
-            input.ID = "txtFooterHighrisk"
-            CType(input, IAttributeAccessor).SetAttribute("style", "width:  80%;")
-            CType(input, IAttributeAccessor).SetAttribute("class", "clsclear")
-            input.MaxLength = 10
-            Return input
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control133() As HtmlTableCell
-            Dim cell As New HtmlTableCell("td")
-            cell.TemplateControl = Me
-            CType(cell, IAttributeAccessor).SetAttribute("style", "width: 3%;")
-            cell.ID = "tdfooterHighRisks"
-            CType(cell, IAttributeAccessor).SetAttribute("class", "clsLessdata")
-            Dim input As HtmlInputText
-            Dim parser As IParserAccessor = cell
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        "))
-            input = __BuildControl__control134()
-            parser.AddParsedSubObject(input)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-            Return cell
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control135() As HtmlTextArea
-            Dim textArea As New HtmlTextArea()
-            textArea.TemplateControl = Me
-            textArea.ID = "txtFooterComments"
-            ' The inline height of 100px takes precedence over the 5 rows for the visible height.
-            CType(textArea, IAttributeAccessor).SetAttribute("style", "width: 90%;height:100px; ")
-            CType(textArea, IAttributeAccessor).SetAttribute("class", "clsclear clasAntComments clstextarea Dictionary EnableTemplate EMRTemplate")
-            ' A custom data attribute is passed through unchanged on the rendered text area.
-            CType(textArea, IAttributeAccessor).SetAttribute("data-templtype", "SPCOMMENTS")
-            textArea.Rows = 5
-            ' HtmlTextArea has no MaxLength property, so the 3000-character limit is written as a
-            ' raw maxlength attribute. The browser enforces it.
-            CType(textArea, IAttributeAccessor).SetAttribute("maxlength", "3000")
-            Return textArea
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control136() As ImageButton
-            Dim button As New ImageButton()
-            button.TemplateControl = Me
-            button.ApplyStyleSheetSkin(Me)
-            button.ImageUrl = "../Img/OK.png"
-            CType(button, IAttributeAccessor).SetAttribute("Style", "padding: 2px")
-            ' The repeater's ItemCommand handler tells this button apart by the exact string
-            ' "AddRow". Renaming it on one side only makes the click do nothing there.
-            button.CommandName = "AddRow"
-            button.CssClass = "NewButton"
-            button.ID = "imgAdd"
-            button.ToolTip = "Add Item"
-            Return button
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Sub __BuildControl__control97(ByVal __ctrl As Control)
+        <DebuggerNonUserCode()> _
+        Private Sub __BuildControl__control10(ByVal __ctrl As Control)
             Dim parser As IParserAccessor = __ctrl
-            ' The entry row opens with class TableData. Each cell added below must keep the <td>
-            ' tags balanced so the columns line up with the header and the item rows.
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                <tr class=""TableData"">" & vbCrLf & "                                    <td style='width: 2%;'>"))
-            Dim hidden1 As HtmlInputHidden = __BuildControl__control98()
-            parser.AddParsedSubObject(hidden1)
-            Dim hidden2 As HtmlInputHidden = __BuildControl__control99()
-            parser.AddParsedSubObject(hidden2)
-            parser.AddParsedSubObject(New LiteralControl("</td>" & vbCrLf & "                                    <td style='width: 5%;'>" & vbCrLf & "                                        "))
-            Dim input1 As HtmlInputText = __BuildControl__control100()
-            parser.AddParsedSubObject(input1)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                    <td style='width: 4%;'>" & vbCrLf & "                                        "))
-            Dim input2 As HtmlInputText = __BuildControl__control101()
-            parser.AddParsedSubObject(input2)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                    <td style='width: 5%;text-align:right;'>" & vbCrLf & "                                        "))
-            Dim input3 As HtmlInputText = __BuildControl__control102()
-            parser.AddParsedSubObject(input3)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                     <td style='width: 10%;'>                                       " & vbCrLf & "                                        "))
-            Dim textArea1 As HtmlTextArea = __BuildControl__control103()
-            parser.AddParsedSubObject(textArea1)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                    "))
-            Dim cell1 As HtmlTableCell = __BuildControl__control104()
-            parser.AddParsedSubObject(cell1)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                      <td style='width: 5%;'>" & vbCrLf & "                                        "))
-            Dim input4 As HtmlInputText = __BuildControl__control106()
-            parser.AddParsedSubObject(input4)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                    <td style='width: 10%;'>" & vbCrLf & "                                     " & vbCrLf & "                                        "))
-            Dim input5 As HtmlInputText = __BuildControl__control107()
-            parser.AddParsedSubObject(input5)
-            ' The markup at this point is a slice of the page's literal resource, selected by
-            ' offset and length. Changing either number renders a different slice and can break
-            ' the row's tag structure.
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(23760, 2765, True))
-            Dim input6 As HtmlInputText = __BuildControl__control108()
-            parser.AddParsedSubObject(input6)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                     "))
-            Dim cell2 As HtmlTableCell = __BuildControl__control109()
-            parser.AddParsedSubObject(cell2)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    <td style='width: 8%;'>" & vbCrLf & "                                          "))
-            Dim dropDown As DropDownList = __BuildControl__control111()
-            parser.AddParsedSubObject(dropDown)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                      " & vbCrLf & "                                    </td>" & vbCrLf & "                                      "))
-            Dim cell3 As HtmlTableCell = __BuildControl__control119()
-            parser.AddParsedSubObject(cell3)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                     <td style='width: 3%;' class=""clsLessdata"">" & vbCrLf & "                                        "))
-            Dim input7 As HtmlInputText = __BuildControl__control127()
-            parser.AddParsedSubObject(input7)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                    " & vbCrLf & "                                     " & vbCrLf & "                                    "))
-            Dim cell4 As HtmlTableCell = __BuildControl__control128()
-            parser.AddParsedSubObject(cell4)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    " & vbCrLf & "                                       <td style='width: 8%;' class=""clsLessdata"" >" & vbCrLf & "                                        "))
-            Dim input8 As HtmlInputText = __BuildControl__control130()
-            parser.AddParsedSubObject(input8)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                      "))
-            Dim cell5 As HtmlTableCell = __BuildControl__control131()
-            parser.AddParsedSubObject(cell5)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-            Dim cell6 As HtmlTableCell = __BuildControl__control133()
-            parser.AddParsedSubObject(cell6)
-            ' This literal is also a slice of the literal resource. The comments text area that
-            ' follows sits inside whatever markup this slice opens.
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(26525, 256, True))
-            Dim textArea2 As HtmlTextArea = __BuildControl__control135()
-            parser.AddParsedSubObject(textArea2)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                    <td style='width: 1%;' align=""right"" nowrap>" & vbCrLf & vbCrLf & "                                        "))
-            Dim button As ImageButton = __BuildControl__control136()
-            parser.AddParsedSubObject(button)
-            ' This final resource slice ends the footer row. The offset and length must stay
-            ' paired with the resource.
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(26781, 523, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                <div class=""divLoadStatus"" style=""top: 40px"">" & vbCrLf & "                    Working...Please Wait..." & vbCrLf & "                </div>" & vbCrLf & "            "))
         End Sub
 
-        <DebuggerNonUserCode()>
-        Private Function __BuildControlrptCourseDetail() As Repeater
-            Dim rpt As New Repeater()
-            ' The page field is assigned before the templates and ID are set, so page code reaches
-            ' this same repeater instance.
-            rptCourseDetail = rpt
-            rpt.TemplateControl = Me
-            rpt.HeaderTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control47))
-            rpt.ItemTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control54))
-            ' The footer template builds the entry row for a new visit. A Repeater renders its
-            ' footer after all item rows, and also when the bound list is empty, so a first visit
-            ' can still be entered. Control IDs in the footer are resolved within the footer item,
-            ' so they must be looked up through that item.
-            rpt.FooterTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control97))
-            rpt.ID = "rptCourseDetail"
-            Return rpt
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControlupdateProgress1() As UpdateProgress
+            Dim ctrl As New UpdateProgress()
+            updateProgress1 = ctrl
+            ctrl.ProgressTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control10))
+            ctrl.ID = "updateProgress1"
+            Return ctrl
         End Function
 
-        <DebuggerNonUserCode()>
-        Private Sub __BuildControl__control46(ByVal __ctrl As Control)
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControldivTitle() As HtmlGenericControl
+            Dim ctrl As New HtmlGenericControl("div")
+            divTitle = ctrl
+            CType(ctrl, IAttributeAccessor).SetAttribute("class", "TitleDisplay")
+            ctrl.ID = "divTitle"
+            Dim parser As IParserAccessor = ctrl
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                Antenatal Course" & vbCrLf & "            "))
+            Return ctrl
+        End Function
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControlhdnChanged() As HtmlInputHidden
+            Dim ctrl As New HtmlInputHidden()
+            hdnChanged = ctrl
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
+            ctrl.ID = "hdnChanged"
+            Return ctrl
+        End Function
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControltxtGravida() As HtmlInputText
+            Dim ctrl As New HtmlInputText()
+            txtGravida = ctrl
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
+            ctrl.ID = "txtGravida"
+            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 90%;")
+            ctrl.MaxLength = 10
+            Return ctrl
+        End Function
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControltxtPara() As HtmlInputText
+            Dim ctrl As New HtmlInputText()
+            txtPara = ctrl
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
+            ctrl.ID = "txtPara"
+            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 90%; ")
+            ctrl.MaxLength = 10
+            Return ctrl
+        End Function
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControltxtlivebirth() As HtmlInputText
+            Dim ctrl As New HtmlInputText()
+            txtlivebirth = ctrl
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
+            ctrl.ID = "txtlivebirth"
+            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 90%;")
+            ctrl.MaxLength = 2
+            CType(ctrl, IAttributeAccessor).SetAttribute("onkeypress", "return numOnly(event)")
+            Return ctrl
+        End Function
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControltxttotabortions() As HtmlInputText
+            Dim ctrl As New HtmlInputText()
+            txttotabortions = ctrl
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
+            ctrl.ID = "txttotabortions"
+            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 90%;")
+            ctrl.MaxLength = 2
+            CType(ctrl, IAttributeAccessor).SetAttribute("onkeypress", "return numOnly(event)")
+            Return ctrl
+        End Function
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControltxtEctopic() As HtmlInputText
+            Dim ctrl As New HtmlInputText()
+            txtEctopic = ctrl
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
+            ctrl.ID = "txtEctopic"
+            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 90%;")
+            ctrl.MaxLength = 2
+            CType(ctrl, IAttributeAccessor).SetAttribute("onkeypress", "return numOnly(event)")
+            Return ctrl
+        End Function
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControltxtStillbirths() As HtmlInputText
+            Dim ctrl As New HtmlInputText()
+            txtStillbirths = ctrl
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
+            ctrl.ID = "txtStillbirths"
+            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 90%;")
+            ctrl.MaxLength = 2
+            CType(ctrl, IAttributeAccessor).SetAttribute("onkeypress", "return numOnly(event)")
+            Return ctrl
+        End Function
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControltxtwifeoccupation() As HtmlInputText
+            Dim ctrl As New HtmlInputText()
+            txtwifeoccupation = ctrl
+            ctrl.ID = "txtwifeoccupation"
+            ctrl.MaxLength = 25
+            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 95%;")
+            Return ctrl
+        End Function
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControltxthusoccupation() As HtmlInputText
+            Dim ctrl As New HtmlInputText()
+            txthusoccupation = ctrl
+            ctrl.ID = "txthusoccupation"
+            ctrl.MaxLength = 25
+            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 95%;")
+            Return ctrl
+        End Function
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControltxtHusbandBG() As HtmlInputText
+            Dim ctrl As New HtmlInputText()
+            txtHusbandBG = ctrl
+            ctrl.ID = "txtHusbandBG"
+            ctrl.MaxLength = 25
+            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 95%;")
+            Return ctrl
+        End Function
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControldivconfirmation() As HtmlGenericControl
+            Dim ctrl As New HtmlGenericControl("div")
+            divconfirmation = ctrl
+            ctrl.ID = "divconfirmation"
+            CType(ctrl, IAttributeAccessor).SetAttribute("title", "Confirmation")
+            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 20%; text-align: center; padding-top: 3%; padding-bottom: 2%; font-size: 12px; font-weight: bold; display: none;")
+            Dim parser As IParserAccessor = ctrl
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
+            Return ctrl
+        End Function
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControltxtOtherDiagnosis() As HtmlTextArea
+            Dim ctrl As New HtmlTextArea()
+            txtOtherDiagnosis = ctrl
+            ctrl.Name = "txtOtherDiagnosis"
+            CType(ctrl, IAttributeAccessor).SetAttribute("maxlength", "3990")
+            CType(ctrl, IAttributeAccessor).SetAttribute("class", "clstextarea Dictionary EnableTemplate EMRTemplate")
+            CType(ctrl, IAttributeAccessor).SetAttribute("data-templtype", "DIAGNOSIS")
+            ctrl.Rows = 3
+            ctrl.ID = "txtOtherDiagnosis"
+            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 99%; height: 48px; max-height: 48px;resize: none;")
+            Return ctrl
+        End Function
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControlhidNewflag() As HtmlInputHidden
+            Dim ctrl As New HtmlInputHidden()
+            hidNewflag = ctrl
+            ctrl.TemplateControl = Me
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
+            ctrl.ID = "hidNewflag"
+            ctrl.Value = "F"
+            Return ctrl
+        End Function
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControlhdnPregMode() As HtmlInputHidden
+            Dim ctrl As New HtmlInputHidden()
+            hdnPregMode = ctrl
+            ctrl.TemplateControl = Me
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
+            ctrl.ID = "hdnPregMode"
+            Return ctrl
+        End Function
+
+        <DebuggerNonUserCode()> _
+        Private Sub __BuildControl__control12(ByVal __ctrl As Control)
             Dim parser As IParserAccessor = __ctrl
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
-            ' These hidden fields sit inside the panel's content, so partial refreshes re-render
-            ' them and postbacks carry their values.
-            Dim hiddenMode As HtmlInputHidden = __BuildControlhidMode()
-            parser.AddParsedSubObject(hiddenMode)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
-            Dim hiddenOpnKey As HtmlInputHidden = __BuildControlhidOPNKey()
-            parser.AddParsedSubObject(hiddenOpnKey)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
-            Dim hiddenStartOpnKey As HtmlInputHidden = __BuildControlhidStartOPNKey()
-            parser.AddParsedSubObject(hiddenStartOpnKey)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
-            Dim hiddenModeField As HtmlInputHidden = __BuildControlhdnMode()
-            parser.AddParsedSubObject(hiddenModeField)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
-            Dim rpt As Repeater = __BuildControlrptCourseDetail()
-            parser.AddParsedSubObject(rpt)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(18942, 1589, True))
         End Sub
 
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control138() As AsyncPostBackTrigger
-            Dim trigger As New AsyncPostBackTrigger()
-            ' Commands raised inside the repeater, including the footer's AddRow button, come in
-            ' through ItemCommand. Listing that event here makes them partial postbacks that
-            ' refresh this panel.
-            trigger.ControlID = "rptCourseDetail"
-            trigger.EventName = "ItemCommand"
-            Return trigger
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControl__control14() As DataBoundLiteralControl
+            Dim ctrl As New DataBoundLiteralControl(2, 1)
+            ctrl.TemplateControl = Me
+            ctrl.SetStaticString(0, vbCrLf & "                                <tr >" & vbCrLf & "                                    <td style=""text-align:center"">")
+            ctrl.SetStaticString(1, vbCrLf & "                                        ")
+            AddHandler ctrl.DataBinding, AddressOf __DataBind__control14
+            Return ctrl
         End Function
 
-        <DebuggerNonUserCode()>
-        Private Sub __BuildControl__control137(ByVal __ctrl As UpdatePanelTriggerCollection)
-            Dim trigger As AsyncPostBackTrigger = __BuildControl__control138()
-            __ctrl.Add(trigger)
-        End Sub
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControlupdPanel1() As UpdatePanel
-            Dim panel As New UpdatePanel()
-            updPanel1 = panel
-            panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control46))
-            panel.ID = "updPanel1"
-            ' In Conditional mode the panel re-renders only when its own contents or triggers post
-            ' back, or when Update is called on it. Other postbacks on the page leave its markup
-            ' as it is.
-            panel.UpdateMode = UpdatePanelUpdateMode.Conditional
-            __BuildControl__control137(panel.Triggers)
-            Return panel
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControlhdnRemarksMode() As HtmlInputHidden
-            Dim hidden As New HtmlInputHidden()
-            hdnRemarksMode = hidden
-            hidden.TemplateControl = Me
-            CType(hidden, IAttributeAccessor).SetAttribute("type", "hidden")
-            hidden.ID = "hdnRemarksMode"
-            Return hidden
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Sub __BuildControl__control140(ByVal __ctrl As Control)
-            Dim parser As IParserAccessor = __ctrl
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(27304, 2206, True))
-        End Sub
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control142() As DataBoundLiteralControl
-            ' This literal has two static strings and one bound slot. It renders static 0, then
-            ' the row number, then static 1, which gives the opening <tr>, a centred <td>, the
-            ' number and then a line break.
-            Dim literal As New DataBoundLiteralControl(2, 1)
-            literal.TemplateControl = Me
-            literal.SetStaticString(0, vbCrLf & "                                <tr >" & vbCrLf & "                                    <td style=""text-align:center"">")
-            literal.SetStaticString(1, vbCrLf & "                                        ")
-            AddHandler literal.DataBinding, AddressOf __DataBind__control142
-            Return literal
-        End Function
-
-        Public Sub __DataBind__control142(ByVal sender As Object, ByVal e As EventArgs)
+        Public Sub __DataBind__control14(ByVal sender As Object, ByVal e As EventArgs)
             Dim literal As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As RepeaterItem = CType(literal.BindingContainer, RepeaterItem)
-            ' ItemIndex is zero-based, so one is added to show a row number starting at 1. For
-            ' example, the third visit has ItemIndex 2 and shows "3". The number follows the
-            ' position in the bound list, not any stored serial.
-            literal.SetDataBoundString(0, Convert.ToString(container.ItemIndex + 1, System.Globalization.CultureInfo.CurrentCulture))
+            Dim item As RepeaterItem = CType(literal.BindingContainer, RepeaterItem)
+            literal.SetDataBoundString(0, Convert.ToString(item.ItemIndex + 1, CultureInfo.CurrentCulture))
         End Sub
 
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control143() As HtmlInputHidden
-            Dim hidden As New HtmlInputHidden()
-            hidden.TemplateControl = Me
-            CType(hidden, IAttributeAccessor).SetAttribute("type", "hidden")
-            hidden.ID = "hidItemSlno"
-            ' The value is set only while the repeater is data-bound. On a postback without
-            ' rebinding, the hidden field keeps the value posted back from the browser.
-            AddHandler hidden.DataBinding, AddressOf __DataBinding__control143
-            Return hidden
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControl__control15() As HtmlInputHidden
+            Dim ctrl As New HtmlInputHidden()
+            ctrl.TemplateControl = Me
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
+            ctrl.ID = "hidItemSlno"
+            AddHandler ctrl.DataBinding, AddressOf __DataBinding__control15
+            Return ctrl
         End Function
 
-        Public Sub __DataBinding__control143(ByVal sender As Object, ByVal e As EventArgs)
+        Public Sub __DataBinding__control15(ByVal sender As Object, ByVal e As EventArgs)
             Dim hidden As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(hidden.BindingContainer, RepeaterItem)
-            Dim dataItem As Object = container.DataItem
-            ' The data item is indexed by name through late binding, so each bound row must expose
-            ' an "ORN_SLNO" field, or the bind fails for that row. A DBNull or Nothing value
-            ' becomes an empty string, not an error.
-            hidden.Value = Convert.ToString(dataItem("ORN_SLNO"), System.Globalization.CultureInfo.CurrentCulture)
+            Dim item As RepeaterItem = CType(hidden.BindingContainer, RepeaterItem)
+            hidden.Value = Convert.ToString(item.DataItem("PP_SLNO"), CultureInfo.CurrentCulture)
         End Sub
 
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control144() As HtmlInputHidden
-            Dim hidden As New HtmlInputHidden()
-            hidden.TemplateControl = Me
-            CType(hidden, IAttributeAccessor).SetAttribute("type", "hidden")
-            hidden.ID = "hidDate"
-            AddHandler hidden.DataBinding, AddressOf __DataBinding__control144
-            Return hidden
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControl__control16() As HtmlInputHidden
+            Dim ctrl As New HtmlInputHidden()
+            ctrl.TemplateControl = Me
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
+            ctrl.ID = "hidYear"
+            AddHandler ctrl.DataBinding, AddressOf __DataBinding__control16
+            Return ctrl
         End Function
 
-    End Class
+        Public Sub __DataBinding__control16(ByVal sender As Object, ByVal e As EventArgs)
+            Dim hidden As HtmlInputHidden = CType(sender, HtmlInputHidden)
+            Dim item As RepeaterItem = CType(hidden.BindingContainer, RepeaterItem)
+            hidden.Value = Convert.ToString(item.DataItem("PP_YEAR"), CultureInfo.CurrentCulture)
+        End Sub
 
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControl__control17() As HtmlInputHidden
+            Dim ctrl As New HtmlInputHidden()
+            ctrl.TemplateControl = Me
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
+            ctrl.ID = "hidGender"
+            AddHandler ctrl.DataBinding, AddressOf __DataBinding__control17
+            Return ctrl
+        End Function
+
+        Public Sub __DataBinding__control17(ByVal sender As Object, ByVal e As EventArgs)
+            Dim hidden As HtmlInputHidden = CType(sender, HtmlInputHidden)
+            Dim item As RepeaterItem = CType(hidden.BindingContainer, RepeaterItem)
+            hidden.Value = Convert.ToString(item.DataItem("PP_GENDER"), CultureInfo.CurrentCulture)
+        End Sub
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControl__control18() As HtmlInputHidden
+            Dim ctrl As New HtmlInputHidden()
+            ctrl.TemplateControl = Me
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
+            ctrl.ID = "hidGestAge"
+            AddHandler ctrl.DataBinding, AddressOf __DataBinding__control18
+            Return ctrl
+        End Function
+
+        Public Sub __DataBinding__control18(ByVal sender As Object, ByVal e As EventArgs)
+            Dim hidden As HtmlInputHidden = CType(sender, HtmlInputHidden)
+            Dim item As RepeaterItem = CType(hidden.BindingContainer, RepeaterItem)
+            hidden.Value = Convert.ToString(item.DataItem("PP_GESTAGE"), CultureInfo.CurrentCulture)
+        End Sub
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControl__control19() As HtmlInputHidden
+            Dim ctrl As New HtmlInputHidden()
+            ctrl.TemplateControl = Me
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
+            ctrl.ID = "hidBirthWt"
+            AddHandler ctrl.DataBinding, AddressOf __DataBinding__control19
+            Return ctrl
+        End Function
+
+        Public Sub __DataBinding__control19(ByVal sender As Object, ByVal e As EventArgs)
+            Dim hidden As HtmlInputHidden = CType(sender, HtmlInputHidden)
+            Dim item As RepeaterItem = CType(hidden.BindingContainer, RepeaterItem)
+            hidden.Value = Convert.ToString(item.DataItem("PP_BIRTHWT"), CultureInfo.CurrentCulture)
+        End Sub
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControl__control20() As HtmlInputHidden
+            Dim ctrl As New HtmlInputHidden()
+            ctrl.TemplateControl = Me
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
+            ctrl.ID = "hidDelType"
+            AddHandler ctrl.DataBinding, AddressOf __DataBinding__control20
+            Return ctrl
+        End Function
+
+        Public Sub __DataBinding__control20(ByVal sender As Object, ByVal e As EventArgs)
+            Dim hidden As HtmlInputHidden = CType(sender, HtmlInputHidden)
+            Dim item As RepeaterItem = CType(hidden.BindingContainer, RepeaterItem)
+            hidden.Value = Convert.ToString(item.DataItem("PP_DELTYPE"), CultureInfo.CurrentCulture)
+        End Sub
+
+        <DebuggerNonUserCode()> _
+        Private Function __BuildControl__control21() As HtmlInputHidden
+            Dim ctrl As New HtmlInputHidden()
+            ctrl.TemplateControl = Me
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
+            ctrl.ID = "hidBirthPlace"
+            AddHandler ctrl.DataBinding, AddressOf __DataBinding__control21
+            Return ctrl
+        End Function
+
+        Public Sub __DataBinding__control21(ByVal sender As Object, ByVal e As EventArgs)
+            Dim hidden As HtmlInputHidden = CType(sender, HtmlInputHidden)
+            Dim item As RepeaterItem = CType(hidden.BindingContainer, RepeaterItem)
+            hidden.Value = Convert.ToString(item.DataItem("PP_BIRTHPLACE"), CultureInfo.CurrentCulture)
+        End Sub
+    End Class
 End Namespace
