@@ -18,9 +18,8 @@ Partial Class EMR_AntenatalCourse
     Public Sub LoadAntenatalCourse()
         'Retrieve EMR_ANTENATAL_NOTES table data which contains the latest antenatal course
         Dim objAntenatalBs As AntenatalBLL = New AntenatalBLL()
-        Dim objAntenatalDto As OpConsultDto = New OpConsultDto()
+        Dim objOpConsultDto As OpConsultDto = New OpConsultDto()
         Dim objOpBs As OpConsultBLL = New OpConsultBLL()
-        Dim objDiagnosisBs As DiagnosisBLL = New DiagnosisBLL()
         Dim objSettingsBs As SettingsBLL = New SettingsBLL()
         Dim objDocSettingDto As DoctorSettingsDto = New DoctorSettingsDto()
         Dim objFunction As GenFunction = New GenFunction
@@ -43,18 +42,18 @@ Partial Class EMR_AntenatalCourse
             objDocSettingDto = objSettingsBs.GetDoctorSettings(Request("DoCode"))
             ' The doctor's own consultation for this visit is looked up first. Its key decides
             ' which branch below fills the page.
-            objAntenatalDto = objOpBs.GetOpConsultation(Request("VisitNo"), Request("pt_no"), Request("DoCode"), "N")
+            objOpConsultDto = objOpBs.GetOpConsultation(Request("VisitNo"), Request("pt_no"), Request("DoCode"), "N")
 
             ' OpnKey above 0 means a consultation exists for this visit, patient and requesting
             ' doctor. Otherwise the Else branch at the end builds the page from patient-wide data
             ' only.
-            If objAntenatalDto.OpnKey > 0 Then
-                txtOtherDiagnosis.Value = objAntenatalDto.OtherDiagnosis
-                hidOPNKey.Value = objAntenatalDto.OpnKey
+            If objOpConsultDto.OpnKey > 0 Then
+                txtOtherDiagnosis.Value = objOpConsultDto.OtherDiagnosis
+                hidOPNKey.Value = objOpConsultDto.OpnKey
 
                 ' Only the first returned row of the obstetrics chart is shown, and any further
                 ' rows are ignored.
-                dtOPNotes = objAntenatalBs.LoadAntenatalNotes(CInt(objAntenatalDto.OpnKey), "", "", Nothing, Nothing, "OBSTETRICSCHART")
+                dtOPNotes = objAntenatalBs.LoadAntenatalNotes(CInt(objOpConsultDto.OpnKey), "", "", Nothing, Nothing, "OBSTETRICSCHART")
 
                 If dtOPNotes IsNot Nothing AndAlso dtOPNotes.Rows.Count > 0 Then
                     drOPNotes = dtOPNotes.Rows(0)
@@ -197,7 +196,7 @@ Partial Class EMR_AntenatalCourse
 
                     ' Passes the consultation key here, while the branches without a chart row
                     ' pass 0.
-                    dtPregDetail = objAntenatalBs.LoadPrevPregnancyDetails(CInt(objAntenatalDto.OpnKey), Request("PT_NO").ToString(), "", Nothing, Nothing)
+                    dtPregDetail = objAntenatalBs.LoadPrevPregnancyDetails(CInt(objOpConsultDto.OpnKey), Request("PT_NO").ToString(), "", Nothing, Nothing)
 
                     ' A Nothing result leaves the repeater unbound rather than binding it to an
                     ' empty source.
@@ -233,7 +232,6 @@ Partial Class EMR_AntenatalCourse
                     dtRemarks = objAntenatalBs.LoadObstetricsRemarks(0, Request("PT_NO").ToString().Trim(), 0)
                     rptObstetricsRemarks.DataSource = dtRemarks
                     rptObstetricsRemarks.DataBind()
-                    Dim doctorDto = New DoctorDto()
                     Dim doctorBs = New DoctorBLL()
                     Dim cri = New Criteria()
 
@@ -261,13 +259,13 @@ Partial Class EMR_AntenatalCourse
                     ' Repeats the consultation lookup across every doctor of the department,
                     ' passing "Y" where the first lookup passed "N". This way a visit recorded by
                     ' a colleague can still supply the other diagnosis.
-                    objAntenatalDto = objOpBs.GetOpConsultation(Request("VisitNo"), Request("pt_no"), sessDocCode, "Y")
+                    objOpConsultDto = objOpBs.GetOpConsultation(Request("VisitNo"), Request("pt_no"), sessDocCode, "Y")
 
-                    If objAntenatalDto.OpnKey > 0 Then
+                    If objOpConsultDto.OpnKey > 0 Then
                         ' A blank or whitespace-only other diagnosis from the consultation falls
                         ' back to the latest one on record for the patient.
-                        If objAntenatalDto.OtherDiagnosis.Trim() <> "" Then
-                            txtOtherDiagnosis.Value = objAntenatalDto.OtherDiagnosis
+                        If objOpConsultDto.OtherDiagnosis.Trim() <> "" Then
+                            txtOtherDiagnosis.Value = objOpConsultDto.OtherDiagnosis
                         Else
                             Dim dtPrevOtherDiagnosis As DataTable = New DataTable()
                             dtPrevOtherDiagnosis = objOpBs.GetLastOtherDiagnosis(Request("pt_no"), "")
@@ -428,7 +426,6 @@ Partial Class EMR_AntenatalCourse
                 rptCourseDetail.DataSource = dtANCourse
                 rptCourseDetail.DataBind()
 
-                Dim doctorDto = New DoctorDto()
                 Dim doctorBs = New DoctorBLL()
                 Dim cri = New Criteria()
 
@@ -448,11 +445,11 @@ Partial Class EMR_AntenatalCourse
                     sessDocCode = sessDocCode & drw("DoCode")
 
                 Next
-                objAntenatalDto = objOpBs.GetOpConsultation(Request("VisitNo"), Request("pt_no"), sessDocCode, "Y")
+                objOpConsultDto = objOpBs.GetOpConsultation(Request("VisitNo"), Request("pt_no"), sessDocCode, "Y")
 
-                If objAntenatalDto.OpnKey > 0 Then
-                    If objAntenatalDto.OtherDiagnosis.Trim() <> "" Then
-                        txtOtherDiagnosis.Value = objAntenatalDto.OtherDiagnosis
+                If objOpConsultDto.OpnKey > 0 Then
+                    If objOpConsultDto.OtherDiagnosis.Trim() <> "" Then
+                        txtOtherDiagnosis.Value = objOpConsultDto.OtherDiagnosis
                     Else
                         Dim dtPrevOtherDiagnosis As DataTable = New DataTable()
                         dtPrevOtherDiagnosis = objOpBs.GetLastOtherDiagnosis(Request("pt_no"), "")

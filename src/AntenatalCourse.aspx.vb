@@ -9,8 +9,6 @@ Partial Class EMR_AntenatalCourse
 
         If Not IsPostBack Then
 
-            Dim gf As New GenFunction
-
             ' Len returns 0 for Nothing, so a missing MenuName query value keeps the title from
             ' the markup.
             If Len(Request("MenuName")) > 0 Then

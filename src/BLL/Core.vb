@@ -31,9 +31,6 @@ Namespace Cylaza.Sysatro.CAS.Core
         End Function
     End Class
 
-    Public Class DiagnosisBLL
-    End Class
-
     Public Class OpConsultBLL
         ''' <summary>
         ''' The consultation of the visit and patient by the doctor (many = "N"), or by any of the

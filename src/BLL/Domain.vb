@@ -17,9 +17,6 @@ Namespace Cylaza.Sysatro.CAS.Domain
         Public Property DepartmentCode As String = ""
     End Class
 
-    Public Class DoctorDto
-    End Class
-
     ''' <summary>
     ''' Conditions of a query: column, operator, value and the conjunction before the next one.
     ''' </summary>
