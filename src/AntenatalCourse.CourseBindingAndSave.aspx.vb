@@ -19,7 +19,7 @@ Partial Class EMR_AntenatalCourse
                 If CType(e.Item.FindControl("hidRemoved"), HtmlInputHidden).Value = "T" Then
                     e.Item.Visible = False
                 End If
-                If Val(CType(e.Item.FindControl("hdnitemOpnkey"), HtmlInputHidden).Value) <> Val(CType(Me.hidOPNKey, HtmlInputHidden).Value) And Val(CType(e.Item.FindControl("hdnitemOpnkey"), HtmlInputHidden).Value) > 0 Then
+                If Val(CType(e.Item.FindControl("hdnitemOpnkey"), HtmlInputHidden).Value) <> Val(Me.hidOPNKey.Value) And Val(CType(e.Item.FindControl("hdnitemOpnkey"), HtmlInputHidden).Value) > 0 Then
                     CType(e.Item.FindControl("imgEdit"), Image).Visible = False
                     CType(e.Item.FindControl("imgDelete"), Image).Visible = False
                 End If
@@ -144,19 +144,18 @@ Partial Class EMR_AntenatalCourse
     End Sub
 
     Public Sub SaveCourseDetails()
-        Dim obj_AntenatalObj As AntenatalBLL
+        Dim objAntenatalBLL As AntenatalBLL
         Dim obj_AntenatalCourse As AntenatalCourseDTO
         Dim obj_AntenatalDTO As AntenatalDTO
         Dim objGen As GenFunction
         Dim opDto As New OpConsultDto
         objGen = New GenFunction
-        Dim dtData As New DataTable
         Dim vDate As String
         Dim i As Integer, K As Integer
         Dim VisitDate As Date
         obj_AntenatalCourse = New AntenatalCourseDTO
         obj_AntenatalDTO = New AntenatalDTO
-        obj_AntenatalObj = New AntenatalBLL
+        objAntenatalBLL = New AntenatalBLL
         Dim objObsRemarks As New ObstetricsRemarks
         Try
 
@@ -166,7 +165,7 @@ Partial Class EMR_AntenatalCourse
             If Me.rptCourseDetail.Items.Count > 0 Then
                 With Me.rptCourseDetail
                     For i = 0 To (Me.rptCourseDetail.Items.Count - 1)
-                        If (Val(CType(.Items(i).FindControl("hdnitemOpnkey"), HtmlInputHidden).Value) = Val(CType(Me.hidOPNKey, HtmlInputHidden).Value)) Or (Val(CType(.Items(i).FindControl("hdnitemOpnkey"), HtmlInputHidden).Value) = 0) Then
+                        If (Val(CType(.Items(i).FindControl("hdnitemOpnkey"), HtmlInputHidden).Value) = Val(Me.hidOPNKey.Value)) Or (Val(CType(.Items(i).FindControl("hdnitemOpnkey"), HtmlInputHidden).Value) = 0) Then
 
                             obj_AntenatalCourse = New AntenatalCourseDTO
                             If CType(.Items(i).FindControl("hidDate"), HtmlInputHidden).Value <> "" Then
@@ -215,7 +214,7 @@ Partial Class EMR_AntenatalCourse
             If rptObstetricsRemarks.Items.Count > 0 Then
                 With rptObstetricsRemarks
                     For K = 0 To (rptObstetricsRemarks.Items.Count - 1)
-                        If (Val(CType(.Items(K).FindControl("hidOPNKey"), HtmlInputHidden).Value) = Val(CType(Me.hidOPNKey, HtmlInputHidden).Value)) Or (Val(CType(.Items(K).FindControl("hidOPNKey"), HtmlInputHidden).Value) = 0) Then
+                        If (Val(CType(.Items(K).FindControl("hidOPNKey"), HtmlInputHidden).Value) = Val(Me.hidOPNKey.Value)) Or (Val(CType(.Items(K).FindControl("hidOPNKey"), HtmlInputHidden).Value) = 0) Then
                             objObsRemarks = New ObstetricsRemarks
                             If CType(.Items(K).FindControl("hidDate"), HtmlInputHidden).Value <> "" Then
                                 objGen.ConvertToDate(CType(.Items(K).FindControl("hidDate"), HtmlInputHidden).Value, objObsRemarks.ORD_DATE, "dd/MM/yyyy")
@@ -328,49 +327,49 @@ Partial Class EMR_AntenatalCourse
             obj_AntenatalDTO.ANC_OBSTETRICSCHART = "Y"
             objGen.ConvertToDate(Request("VisitDate").ToString, opDto.VisitDate, "dd/MM/yyyy")
 
-            If obj_AntenatalObj.SaveAntenatalCouse(opDto, obj_AntenatalDTO) Then
+            If objAntenatalBLL.SaveAntenatalCouse(opDto, obj_AntenatalDTO) Then
                 'Save Prev Preg Details
-                Dim ObjAntenatalOeditP As New PrevPregDTO
+                Dim objPrevPreg As New PrevPregDTO
                 objGen.ConvertToDate(vDate, VisitDate, "dd/MM/yyyy")
                 If rptPregDetail.Items.Count > 0 Then
                     With rptPregDetail
                         For i = 0 To (rptPregDetail.Items.Count - 1)
-                            ObjAntenatalOeditP = New PrevPregDTO
-                            ObjAntenatalOeditP.Slno = CType(.Items(i).FindControl("hidItemSlno"), HtmlInputHidden).Value
-                            ObjAntenatalOeditP.Year = CType(.Items(i).FindControl("hidYear"), HtmlInputHidden).Value
-                            ObjAntenatalOeditP.Gender = CType(.Items(i).FindControl("hidGender"), HtmlInputHidden).Value
+                            objPrevPreg = New PrevPregDTO
+                            objPrevPreg.Slno = CType(.Items(i).FindControl("hidItemSlno"), HtmlInputHidden).Value
+                            objPrevPreg.Year = CType(.Items(i).FindControl("hidYear"), HtmlInputHidden).Value
+                            objPrevPreg.Gender = CType(.Items(i).FindControl("hidGender"), HtmlInputHidden).Value
                             If CType(.Items(i).FindControl("hidGestAge"), HtmlInputHidden).Value <> "" Then
-                                ObjAntenatalOeditP.GestAge = CType(.Items(i).FindControl("hidGestAge"), HtmlInputHidden).Value
+                                objPrevPreg.GestAge = CType(.Items(i).FindControl("hidGestAge"), HtmlInputHidden).Value
                             Else
-                                ObjAntenatalOeditP.GestAge = ""
+                                objPrevPreg.GestAge = ""
                             End If
                             If CType(.Items(i).FindControl("hidBirthWt"), HtmlInputHidden).Value <> "" Then
-                                ObjAntenatalOeditP.birthwt = Convert.ToDouble(CType(.Items(i).FindControl("hidBirthWt"), HtmlInputHidden).Value)
+                                objPrevPreg.birthwt = Convert.ToDouble(CType(.Items(i).FindControl("hidBirthWt"), HtmlInputHidden).Value)
                             Else
-                                ObjAntenatalOeditP.birthwt = 0
+                                objPrevPreg.birthwt = 0
                             End If
 
-                            ObjAntenatalOeditP.DelivaryType = CType(.Items(i).FindControl("hidDelType"), HtmlInputHidden).Value
-                            ObjAntenatalOeditP.BirthPlace = CType(.Items(i).FindControl("hidBirthPlace"), HtmlInputHidden).Value
-                            ObjAntenatalOeditP.duration = CType(.Items(i).FindControl("hidDuration"), HtmlInputHidden).Value
-                            ObjAntenatalOeditP.CurrentStatus = CType(.Items(i).FindControl("hidCurStatus"), HtmlInputHidden).Value
-                            ObjAntenatalOeditP.Comments = CType(.Items(i).FindControl("hidComments"), HtmlInputHidden).Value
+                            objPrevPreg.DelivaryType = CType(.Items(i).FindControl("hidDelType"), HtmlInputHidden).Value
+                            objPrevPreg.BirthPlace = CType(.Items(i).FindControl("hidBirthPlace"), HtmlInputHidden).Value
+                            objPrevPreg.duration = CType(.Items(i).FindControl("hidDuration"), HtmlInputHidden).Value
+                            objPrevPreg.CurrentStatus = CType(.Items(i).FindControl("hidCurStatus"), HtmlInputHidden).Value
+                            objPrevPreg.Comments = CType(.Items(i).FindControl("hidComments"), HtmlInputHidden).Value
 
                             If CType(.Items(i).FindControl("hidRemoved"), HtmlInputHidden).Value = "T" Then
-                                ObjAntenatalOeditP.Removed = True
+                                objPrevPreg.Removed = True
                             Else
-                                ObjAntenatalOeditP.Removed = False
+                                objPrevPreg.Removed = False
                             End If
-                            ObjAntenatalOeditP.Docode = Request("DoCode").ToString.Trim
+                            objPrevPreg.Docode = Request("DoCode").ToString.Trim
                             If CType(.Items(i).FindControl("hidOPNKey"), HtmlInputHidden).Value <> "" Then
-                                ObjAntenatalOeditP.OpnKey = CType(.Items(i).FindControl("hidOPNKey"), HtmlInputHidden).Value
+                                objPrevPreg.OpnKey = CType(.Items(i).FindControl("hidOPNKey"), HtmlInputHidden).Value
                             Else
-                                ObjAntenatalOeditP.OpnKey = 0
+                                objPrevPreg.OpnKey = 0
                             End If
-                            obj_AntenatalDTO.lstPrevPreg.Add(ObjAntenatalOeditP)
+                            obj_AntenatalDTO.lstPrevPreg.Add(objPrevPreg)
                         Next
                     End With
-                    If Not obj_AntenatalObj.SavePrevPregnancies(opDto, obj_AntenatalDTO) Then
+                    If Not objAntenatalBLL.SavePrevPregnancies(opDto, obj_AntenatalDTO) Then
                         Me.RunScript("ShowError('Error','Failed to save previous pregnancy details');", False)
                         Exit Sub
                     End If
