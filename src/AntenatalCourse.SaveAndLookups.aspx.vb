@@ -120,33 +120,33 @@ Partial Class EMR_AntenatalCourse
     End Sub
     <WebMethod()>
     Public Shared Function GetGestAge(PatientNo As String, Coursedate As String) As String
-        Dim reqAntenatalBLL As New AntenatalBLL()
-        Dim dtEDD As DataTable
-        Dim GenFunction As New GenFunction()
-        dtEDD = New DataTable
+        Dim objAntenatalBLL As New AntenatalBLL()
+        Dim dtNotes As DataTable
+        Dim objGen As New GenFunction()
+        dtNotes = New DataTable
         Dim value As String
-        Dim dtEDD_date As Date
+        Dim dtCourseDate As Date
         Dim GestAge As String = ""
         Dim Weeks As Integer = 0
         Dim Days As Integer = 0
-        Dim Vbllptcareplan As New VitalsBLL
-        Dim Vdbltbl As DataTable
-        Dim vitalstr As String = ""
+        Dim objVitalsBLL As New VitalsBLL
+        Dim dtVitals As DataTable
+        Dim vWeight As String = ""
         Dim vBp As String = ""
         Try
-            GenFunction.ConvertToDate(Coursedate, dtEDD_date, "dd/MM/yyyy")
-            Vdbltbl = Vbllptcareplan.RetrieveByVisitDateinRightPanel(PatientNo, 10, dtEDD_date)
-            If Vdbltbl.Rows.Count > 0 Then
-                vitalstr = Vdbltbl.Rows(0)("Weight").ToString
-                vBp = Vdbltbl.Rows(0)("SBP").ToString & "/" & Vdbltbl.Rows(0)("DBP").ToString
+            objGen.ConvertToDate(Coursedate, dtCourseDate, "dd/MM/yyyy")
+            dtVitals = objVitalsBLL.RetrieveByVisitDateinRightPanel(PatientNo, 10, dtCourseDate)
+            If dtVitals.Rows.Count > 0 Then
+                vWeight = dtVitals.Rows(0)("Weight").ToString
+                vBp = dtVitals.Rows(0)("SBP").ToString & "/" & dtVitals.Rows(0)("DBP").ToString
             End If
-            dtEDD = reqAntenatalBLL.LoadAntenatalNotes(0, PatientNo, "", Date.MinValue, Date.MinValue, "")
-            If dtEDD IsNot Nothing AndAlso dtEDD.Rows.Count > 0 Then
-                Dim dtRow As DataRow = dtEDD.Rows(0)
+            dtNotes = objAntenatalBLL.LoadAntenatalNotes(0, PatientNo, "", Date.MinValue, Date.MinValue, "")
+            If dtNotes IsNot Nothing AndAlso dtNotes.Rows.Count > 0 Then
+                Dim dtRow As DataRow = dtNotes.Rows(0)
                 If Not IsDBNull(dtRow("EDD")) Then
-                    Dim dtEDD_EDD As Date = CType(dtRow("EDD"), Date)
-                    GenFunction.ConvertToDate(Coursedate, dtEDD_date, "dd/MM/yyyy")
-                    Dim results As TimeSpan = dtEDD_EDD.Subtract(dtEDD_date)
+                    Dim dtEDD As Date = CType(dtRow("EDD"), Date)
+                    objGen.ConvertToDate(Coursedate, dtCourseDate, "dd/MM/yyyy")
+                    Dim results As TimeSpan = dtEDD.Subtract(dtCourseDate)
                     Dim WDDiff As Double = results.Days
                     Weeks = CInt(Fix((280 - WDDiff) / 7))
                     Days = CInt(((280 - WDDiff) Mod 7))
@@ -164,37 +164,35 @@ Partial Class EMR_AntenatalCourse
                         End If
                     End If
 
-                    value = GestAge & "@" & vitalstr & "@" & vBp
+                    value = GestAge & "@" & vWeight & "@" & vBp
                 Else
-                    value = GestAge & "@" & vitalstr & "@" & vBp
+                    value = GestAge & "@" & vWeight & "@" & vBp
                 End If
             Else
-                value = GestAge & "@" & vitalstr & "@" & vBp
+                value = GestAge & "@" & vWeight & "@" & vBp
             End If
         Catch ex As Exception
-            GenFunction.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            objGen.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
             Return Nothing
         End Try
         Return value
     End Function
 
     Private Function LoadLabResult(Optional ByVal sHistory As String = "") As Boolean
-        Dim dtData As New DataTable, dtdata1 As DataTable, vResult As Date
-        Dim stbLabResult As New System.Text.StringBuilder, RowDate As String
+        Dim dtLabResults As DataTable, vResult As Date
+        Dim stbLabResult As New System.Text.StringBuilder
         Dim vstartdate As Date, venddate As Date
         Dim i As Integer = 0, dtlab As New DataTable
         Dim objDb As ClassDbFunctions
-        Dim Symbooll As String
-        Dim visitdate As String = ""
+        Dim sSymbol As String
         Dim style As String = ""
         Dim objBLL As New LabResultBLL
         Dim objOp As New OpConsultBLL
         objDb = New ClassDbFunctions
-        RowDate = ""
         Dim dtopv As DataTable = New DataTable
         Dim showasnormal As String = "Y"
         Dim strWhere As String = ""
-        Dim Previousvist As DataTable
+        Dim dtPreviousVisits As DataTable
         Try
 
             If sHistory = "Y" Then
@@ -211,13 +209,13 @@ Partial Class EMR_AntenatalCourse
                     dtopv = objOp.GetOpVisits(Request("pt_no"), Request("DoCode"), 0, "N")
                     If dtopv.Rows.Count > 0 Then
                         If dtopv.Select("VISITDATE <= #" & vResult.ToString & "#").Length > 0 Then
-                            Previousvist = (dtopv.Select("VISITDATE <= #" & vResult.ToString & "#", "VISITDATE DESC")).CopyToDataTable()
-                            If Previousvist.Rows.Count > 0 Then
-                                venddate = CType(Previousvist.Rows(0)("VISITDATE"), Date)
-                                If Previousvist.Rows.Count > 1 Then
-                                    vstartdate = CType(Previousvist.Rows(1)("VISITDATE"), Date)
+                            dtPreviousVisits = (dtopv.Select("VISITDATE <= #" & vResult.ToString & "#", "VISITDATE DESC")).CopyToDataTable()
+                            If dtPreviousVisits.Rows.Count > 0 Then
+                                venddate = CType(dtPreviousVisits.Rows(0)("VISITDATE"), Date)
+                                If dtPreviousVisits.Rows.Count > 1 Then
+                                    vstartdate = CType(dtPreviousVisits.Rows(1)("VISITDATE"), Date)
                                 Else
-                                    vstartdate = CType(Previousvist.Rows(0)("VISITDATE"), Date)
+                                    vstartdate = CType(dtPreviousVisits.Rows(0)("VISITDATE"), Date)
                                 End If
                             End If
                         End If
@@ -233,59 +231,55 @@ Partial Class EMR_AntenatalCourse
                 Dim cnt As Integer = objBLL.SelecteLabResulsforRightPanel(Request("DoCode"))
                 If cnt <> 0 Then
                     If cnt > 0 Then
-                        dtdata1 = objBLL.GetLabResults(Request("pt_no"), vstartdate, venddate, "", "", "", "", Request("DoCode"), showasnormal, 0, "", 0, "")
-                        If dtdata1.Select(strWhere, "bmd_date DESC").Length > 0 Then
+                        dtLabResults = objBLL.GetLabResults(Request("pt_no"), vstartdate, venddate, "", "", "", "", Request("DoCode"), showasnormal, 0, "", 0, "")
+                        If dtLabResults.Select(strWhere, "bmd_date DESC").Length > 0 Then
 
-                            Dim barr() As String = (From row In dtdata1.Rows
-                                                   Order By CType(row, DataRow)("TSC_COL_SPAN") Descending, CType(row, DataRow)("TSC_POS") Descending, CType(row, DataRow)("TSC_HDR_NAME")
-                                                  Select CStr(CType(row, DataRow)("TSC_HDR_NAME"))).Distinct.ToArray
+                            Dim headers() As String = (From row As DataRow In dtLabResults.Rows
+                                                   Order By row("TSC_COL_SPAN") Descending, row("TSC_POS") Descending, row("TSC_HDR_NAME")
+                                                  Select CStr(row("TSC_HDR_NAME"))).Distinct.ToArray
 
-                            Dim sarr() As String = (From row In dtdata1.Rows
-                                               Order By CType(row, DataRow)("TSC_POS") Descending
-                                              Select CStr(CType(row, DataRow)("TSC_PDCODESUB"))).Distinct.ToArray
-
-                            Dim sarrsp() As String = (From row In dtdata1.Rows
-                                               Order By CType(row, DataRow)("TSC_COL_SPAN") Descending, CType(row, DataRow)("TSC_POS") Descending
-                                              Select CStr(CType(row, DataRow)("TSC_PDCODESUB"))).Distinct.ToArray
+                            Dim testCodes() As String = (From row As DataRow In dtLabResults.Rows
+                                               Order By row("TSC_POS") Descending
+                                              Select CStr(row("TSC_PDCODESUB"))).Distinct.ToArray
 
                             stbLabResult.Append(" <tr>")
                             stbLabResult.Append(" <td class='TableHead'><b>Date</b></td>")
 
-                            For iCount As Integer = 0 To barr.Length - 1 Step 1
+                            For iCount As Integer = 0 To headers.Length - 1 Step 1
 
-                                stbLabResult.Append("<td class='TableHead' style='text-align: center;'><b>" & HttpUtility.HtmlEncode(barr(iCount)) & "</b></td>")
+                                stbLabResult.Append("<td class='TableHead' style='text-align: center;'><b>" & HttpUtility.HtmlEncode(headers(iCount)) & "</b></td>")
                             Next
 
                             stbLabResult.Append("</tr>")
 
-                            For iCount As Integer = 0 To sarr.Length - 1 Step 1
+                            For iCount As Integer = 0 To testCodes.Length - 1 Step 1
                                 stbLabResult.Append("<tr>")
 
-                                If dtdata1.Select("tsc_pdcodesub='" & sarr(iCount) & "'", "bmd_date DESC").Length > 0 Then
-                                    For Each drow As DataRow In dtdata1.Select("tsc_pdcodesub='" & sarr(iCount) & "'", "bmd_date DESC")
+                                If dtLabResults.Select("tsc_pdcodesub='" & testCodes(iCount) & "'", "bmd_date DESC").Length > 0 Then
+                                    For Each drow As DataRow In dtLabResults.Select("tsc_pdcodesub='" & testCodes(iCount) & "'", "bmd_date DESC")
                                         i = i + 1
                                         If drow("TSC_CHECKED") = "P" Then
-                                            Symbooll = "<span class='Provisional' title='Provisional Result'>P</span>"
+                                            sSymbol = "<span class='Provisional' title='Provisional Result'>P</span>"
                                             style = "class='ProvisionalColor' title='Provisional Result' "
                                         Else
-                                            Symbooll = ""
+                                            sSymbol = ""
                                             style = ""
                                         End If
                                         stbLabResult.Append("<td class='TableData' style='padding-left: 2px;background-color: #ccc;font-weight: bold;padding-top: 3px;' >" & objDb.GetDateString(CDate(drow("bmd_date")), "dd/MM/yyyy hh:mm:ss tt") & "</td>")
-                                        For i1 As Integer = 0 To sarr.Length - 1 Step 1
-                                            If dtdata1.Select("tsc_pdcodesub='" & sarr(i1) & "' and billdatetime='" & drow("billdatetime") & "'", "bmd_date DESC").Length > 0 Then
-                                                For Each drow1 As DataRow In dtdata1.Select("tsc_pdcodesub='" & sarr(i1) & "' and billdatetime='" & drow("billdatetime") & "'", "bmd_date DESC")
+                                        For i1 As Integer = 0 To testCodes.Length - 1 Step 1
+                                            If dtLabResults.Select("tsc_pdcodesub='" & testCodes(i1) & "' and billdatetime='" & drow("billdatetime") & "'", "bmd_date DESC").Length > 0 Then
+                                                For Each drow1 As DataRow In dtLabResults.Select("tsc_pdcodesub='" & testCodes(i1) & "' and billdatetime='" & drow("billdatetime") & "'", "bmd_date DESC")
                                                     If IsDBNull(drow1("TSC_RESULT")) = False And drow1("TSC_RESULT").ToString.Trim <> "" Then
-                                                        stbLabResult.Append("<td  class='TableData FB' style='padding-top: 3px;text-align: center;'>" & Symbooll & "" & HttpUtility.HtmlEncode(Convert.ToString(drow1("TSC_RESULT"))) & " " & HttpUtility.HtmlEncode(Convert.ToString(IIf(IsDBNull(drow1("tsc_resultsymbol")), "", drow1("tsc_resultsymbol")))) & "</td>")
+                                                        stbLabResult.Append("<td  class='TableData FB' style='padding-top: 3px;text-align: center;'>" & sSymbol & "" & HttpUtility.HtmlEncode(Convert.ToString(drow1("TSC_RESULT"))) & " " & HttpUtility.HtmlEncode(Convert.ToString(IIf(IsDBNull(drow1("tsc_resultsymbol")), "", drow1("tsc_resultsymbol")))) & "</td>")
                                                     ElseIf IsDBNull(drow1("TSN_RESULT")) = False And drow1("TSN_RESULT").ToString.Trim <> "" Then
                                                         If IsNumeric(drow1("TSN_FROM_NORM")) And IsNumeric(drow1("TSN_TO_NORM")) Then
                                                             If drow1("TSN_RESULT") < drow1("TSN_FROM_NORM") Or drow1("TSN_RESULT") > drow1("TSN_TO_NORM") Then
-                                                                stbLabResult.Append("<td  class='TableData FB' style='padding-top: 3px;text-align: center;'>" & Symbooll & "<span style='color:red'>" & Val(drow1("TSN_RESULT")) & "  " & HttpUtility.HtmlEncode(Convert.ToString(IIf(IsDBNull(drow1("tsc_resultsymbol")), "", drow1("tsc_resultsymbol")))) & "</span></td>")
+                                                                stbLabResult.Append("<td  class='TableData FB' style='padding-top: 3px;text-align: center;'>" & sSymbol & "<span style='color:red'>" & Val(drow1("TSN_RESULT")) & "  " & HttpUtility.HtmlEncode(Convert.ToString(IIf(IsDBNull(drow1("tsc_resultsymbol")), "", drow1("tsc_resultsymbol")))) & "</span></td>")
                                                             Else
-                                                                stbLabResult.Append("<td  class='TableData FB' style='padding-top: 3px;text-align: center;'>" & Symbooll & "" & Val(drow1("TSN_RESULT")) & "  " & HttpUtility.HtmlEncode(Convert.ToString(IIf(IsDBNull(drow1("tsc_resultsymbol")), "", drow1("tsc_resultsymbol")))) & "</td>")
+                                                                stbLabResult.Append("<td  class='TableData FB' style='padding-top: 3px;text-align: center;'>" & sSymbol & "" & Val(drow1("TSN_RESULT")) & "  " & HttpUtility.HtmlEncode(Convert.ToString(IIf(IsDBNull(drow1("tsc_resultsymbol")), "", drow1("tsc_resultsymbol")))) & "</td>")
                                                             End If
                                                         Else
-                                                            stbLabResult.Append("<td  class='TableData FB' style='padding-top: 3px;text-align: center;'>" & Symbooll & "" & Val(drow1("TSN_RESULT")) & "  " & HttpUtility.HtmlEncode(Convert.ToString(IIf(IsDBNull(drow1("tsc_resultsymbol")), "", drow1("tsc_resultsymbol")))) & "</td>")
+                                                            stbLabResult.Append("<td  class='TableData FB' style='padding-top: 3px;text-align: center;'>" & sSymbol & "" & Val(drow1("TSN_RESULT")) & "  " & HttpUtility.HtmlEncode(Convert.ToString(IIf(IsDBNull(drow1("tsc_resultsymbol")), "", drow1("tsc_resultsymbol")))) & "</td>")
                                                         End If
                                                     Else
                                                         stbLabResult.Append("<td  class='TableData FB' style='padding-top: 3px;text-align: center;'></td>")
@@ -306,14 +300,14 @@ Partial Class EMR_AntenatalCourse
                             Dim objantbll As New AntenatalBLL()
                             dtlab = objantbll.ObstetricsRemarks(Request("DoCode"))
                             If dtlab.Rows.Count > 0 Then
-                                Dim barr() As String = (From row In dtlab.Rows
-                                                 Order By CType(row, DataRow)("TSN_Col_Name") Ascending
-                                                Select CStr(CType(row, DataRow)("TSN_Col_Name"))).Distinct.ToArray
+                                Dim headers() As String = (From row As DataRow In dtlab.Rows
+                                                 Order By row("TSN_Col_Name") Ascending
+                                                Select CStr(row("TSN_Col_Name"))).Distinct.ToArray
                                 stbLabResult.Append("<table class='TableData FS11' bgcolor='#FFFFFF' style='width: 100%;'>")
                                 stbLabResult.Append(" <tr>")
                                 stbLabResult.Append(" <td class='TableHead'><b>Date</b></td>")
-                                For iCount As Integer = 0 To barr.Length - 1 Step 1
-                                    stbLabResult.Append("<td class='TableHead' style='text-align: center;'><b>" & HttpUtility.HtmlEncode(barr(iCount)) & "</b></td>")
+                                For iCount As Integer = 0 To headers.Length - 1 Step 1
+                                    stbLabResult.Append("<td class='TableHead' style='text-align: center;'><b>" & HttpUtility.HtmlEncode(headers(iCount)) & "</b></td>")
                                 Next
                                 stbLabResult.Append(" </tr>")
                                 stbLabResult.Append(" <tr><td class='TableData' style='text-align: left;' colspan='3'>" & "No Remarks found." & "</td></tr>")
