@@ -41,10 +41,10 @@ Partial Class EMR_AntenatalCourse
         Dim tempDate As DateTime
 
         Dim Index As Integer
-        Dim Str() As String
+        Dim EditArgs() As String
 
         Dim SelectIndex As Integer
-        Dim Temp() As String
+        Dim DeleteArgs() As String
 
         Dim ChangedIndex As Integer
 
@@ -59,43 +59,43 @@ Partial Class EMR_AntenatalCourse
             Case "AddRow"
                 ' The footer is taken to be the repeater's last control, so the markup must keep a
                 ' FooterTemplate. FindControl then resolves the footer fields by their IDs.
-                Dim ctrTemp = rptPregDetail.Controls(rptPregDetail.Controls.Count - 1).Controls(0)
+                Dim ctrFooter = rptPregDetail.Controls(rptPregDetail.Controls.Count - 1).Controls(0)
 
-                If DirectCast(ctrTemp.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value = "" Then
+                If DirectCast(ctrFooter.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value = "" Then
                     RunScript("ShowError('Warning','Year cannot be blank');", False)
-                    DirectCast(ctrTemp.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Focus()
+                    DirectCast(ctrFooter.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Focus()
                     GoTo LastHere
                 End If
-                If DirectCast(ctrTemp.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value.Trim().Length < 4 Then
+                If DirectCast(ctrFooter.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value.Trim().Length < 4 Then
                     RunScript("ShowError('Warning','Enter A Valied Year');", False)
                     GoTo LastHere
                 End If
                 ' Val reads the year's leading number, so this compares numbers: "10000" and
                 ' " 2030" are later than the current year. Text that is no number is left to the
                 ' check below.
-                If Val(DirectCast(ctrTemp.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value) > CDbl(currentYear) Then
+                If Val(DirectCast(ctrFooter.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value) > CDbl(currentYear) Then
                     RunScript("ShowError('Warning','Year Must Be Less Than Current Year');", False)
-                    DirectCast(ctrTemp.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Focus()
+                    DirectCast(ctrFooter.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Focus()
                     GoTo LastHere
                 End If
 
                 ' Input that is not numeric, and years more than 150 before the current year, are
                 ' rejected.
-                If Not IsNumeric(DirectCast(ctrTemp.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value) OrElse CDbl(CDbl(DirectCast(ctrTemp.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value)) < (CDbl(currentYear) - 150) Then
+                If Not IsNumeric(DirectCast(ctrFooter.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value) OrElse CDbl(DirectCast(ctrFooter.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value) < (CDbl(currentYear) - 150) Then
                     RunScript("ShowError('Warning','Enter A Valied Year');", False)
-                    DirectCast(ctrTemp.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Focus()
+                    DirectCast(ctrFooter.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Focus()
                     GoTo LastHere
                 End If
 
-                objGenFn.ConvertToDate(DirectCast(ctrTemp.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value, tempDate, "dd/MM/yyyy")
+                objGenFn.ConvertToDate(DirectCast(ctrFooter.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value, tempDate, "dd/MM/yyyy")
 
                 ' Gender may be left blank. Otherwise only the upper-case codes M, F, O or T are
                 ' accepted.
-                If DirectCast(ctrTemp.FindControl("txtfootergender"), HtmlControls.HtmlInputText).Value = "" Then
+                If DirectCast(ctrFooter.FindControl("txtfootergender"), HtmlControls.HtmlInputText).Value = "" Then
                 Else
-                    If DirectCast(ctrTemp.FindControl("txtfootergender"), HtmlControls.HtmlInputText).Value <> "M" And DirectCast(ctrTemp.FindControl("txtfootergender"), HtmlControls.HtmlInputText).Value <> "F" And DirectCast(ctrTemp.FindControl("txtfootergender"), HtmlControls.HtmlInputText).Value <> "O" And DirectCast(ctrTemp.FindControl("txtfootergender"), HtmlControls.HtmlInputText).Value <> "T" Then
+                    If DirectCast(ctrFooter.FindControl("txtfootergender"), HtmlControls.HtmlInputText).Value <> "M" And DirectCast(ctrFooter.FindControl("txtfootergender"), HtmlControls.HtmlInputText).Value <> "F" And DirectCast(ctrFooter.FindControl("txtfootergender"), HtmlControls.HtmlInputText).Value <> "O" And DirectCast(ctrFooter.FindControl("txtfootergender"), HtmlControls.HtmlInputText).Value <> "T" Then
                         RunScript("ShowError('Warning','Enter A Valied Gender');", False)
-                        DirectCast(ctrTemp.FindControl("txtfootergender"), HtmlControls.HtmlInputText).Focus()
+                        DirectCast(ctrFooter.FindControl("txtfootergender"), HtmlControls.HtmlInputText).Focus()
                         GoTo LastHere
                     End If
                 End If
@@ -126,14 +126,14 @@ Partial Class EMR_AntenatalCourse
                     Next
                 End With
 
-                ctrTemp = rptPregDetail.Controls(rptPregDetail.Controls.Count - 1).Controls(0)
+                ctrFooter = rptPregDetail.Controls(rptPregDetail.Controls.Count - 1).Controls(0)
                 ' The footer replaces an existing row only while an edit is open (mode "E") and a
                 ' row matches both its serial and its key. The mode is then cleared, so the next
                 ' add creates a new row.
-                If dt.Select("PP_SLNO='" + DirectCast(ctrTemp.FindControl("hidFooterItemSlno"), HtmlControls.HtmlInputHidden).Value + "' and OPN_KEY='" + DirectCast(ctrTemp.FindControl("hidFooterOPNKey"), HtmlControls.HtmlInputHidden).Value + "'").Count > 0 And hdnPregMode.Value = "E" Then
+                If dt.Select("PP_SLNO='" + DirectCast(ctrFooter.FindControl("hidFooterItemSlno"), HtmlControls.HtmlInputHidden).Value + "' and OPN_KEY='" + DirectCast(ctrFooter.FindControl("hidFooterOPNKey"), HtmlControls.HtmlInputHidden).Value + "'").Count > 0 And hdnPregMode.Value = "E" Then
                     hdnPregMode.Value = ""
                     ' This row already belongs to dt, so the assignments below update it in place.
-                    dr = dt.Select("PP_SLNO='" + DirectCast(ctrTemp.FindControl("hidfooterItemSlno"), HtmlControls.HtmlInputHidden).Value + "' and OPN_KEY='" + DirectCast(ctrTemp.FindControl("hidFooterOPNKey"), HtmlControls.HtmlInputHidden).Value + "'").FirstOrDefault()
+                    dr = dt.Select("PP_SLNO='" + DirectCast(ctrFooter.FindControl("hidfooterItemSlno"), HtmlControls.HtmlInputHidden).Value + "' and OPN_KEY='" + DirectCast(ctrFooter.FindControl("hidFooterOPNKey"), HtmlControls.HtmlInputHidden).Value + "'").FirstOrDefault()
                 Else
                     dr = dt.NewRow()
                     dr.Item("PP_SLNO") = SlNo + 1
@@ -141,24 +141,24 @@ Partial Class EMR_AntenatalCourse
                     dr.Item("Removed") = "F"
                 End If
 
-                dr.Item("PP_YEAR") = DirectCast(ctrTemp.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value
-                dr.Item("PP_GENDER") = DirectCast(ctrTemp.FindControl("txtfootergender"), HtmlControls.HtmlInputText).Value
-                dr.Item("PP_GESTAGE") = DirectCast(ctrTemp.FindControl("txtfootergestage"), HtmlControls.HtmlInputText).Value
-                dr.Item("PP_BIRTHWT") = DirectCast(ctrTemp.FindControl("txtfooterbirthweight"), HtmlControls.HtmlInputText).Value
-                dr.Item("PP_DELTYPE") = DirectCast(ctrTemp.FindControl("txtfooterdeliverytype"), HtmlControls.HtmlInputText).Value
-                dr.Item("PP_BIRTHPLACE") = DirectCast(ctrTemp.FindControl("txtfooterbirthplace"), HtmlControls.HtmlInputText).Value
-                dr.Item("PP_DURATION") = DirectCast(ctrTemp.FindControl("txtfooterduration"), HtmlControls.HtmlInputText).Value
-                dr.Item("PPC_CURRSTATUS") = DirectCast(ctrTemp.FindControl("txtFooterCurStatus"), HtmlControls.HtmlInputText).Value
-                dr.Item("PP_COMMENTS") = DirectCast(ctrTemp.FindControl("txtfootercomments"), HtmlControls.HtmlInputText).Value
+                dr.Item("PP_YEAR") = DirectCast(ctrFooter.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value
+                dr.Item("PP_GENDER") = DirectCast(ctrFooter.FindControl("txtfootergender"), HtmlControls.HtmlInputText).Value
+                dr.Item("PP_GESTAGE") = DirectCast(ctrFooter.FindControl("txtfootergestage"), HtmlControls.HtmlInputText).Value
+                dr.Item("PP_BIRTHWT") = DirectCast(ctrFooter.FindControl("txtfooterbirthweight"), HtmlControls.HtmlInputText).Value
+                dr.Item("PP_DELTYPE") = DirectCast(ctrFooter.FindControl("txtfooterdeliverytype"), HtmlControls.HtmlInputText).Value
+                dr.Item("PP_BIRTHPLACE") = DirectCast(ctrFooter.FindControl("txtfooterbirthplace"), HtmlControls.HtmlInputText).Value
+                dr.Item("PP_DURATION") = DirectCast(ctrFooter.FindControl("txtfooterduration"), HtmlControls.HtmlInputText).Value
+                dr.Item("PPC_CURRSTATUS") = DirectCast(ctrFooter.FindControl("txtFooterCurStatus"), HtmlControls.HtmlInputText).Value
+                dr.Item("PP_COMMENTS") = DirectCast(ctrFooter.FindControl("txtfootercomments"), HtmlControls.HtmlInputText).Value
                 ' A new row with no key of its own takes the page-level key.
-                If DirectCast(ctrTemp.FindControl("hidFooterOPNKey"), HtmlControls.HtmlInputHidden).Value = "" Then
+                If DirectCast(ctrFooter.FindControl("hidFooterOPNKey"), HtmlControls.HtmlInputHidden).Value = "" Then
                     dr.Item("OPN_KEY") = hidOPNKey.Value
                 Else
-                    dr.Item("OPN_KEY") = DirectCast(ctrTemp.FindControl("hidFooterOPNKey"), HtmlControls.HtmlInputHidden).Value
+                    dr.Item("OPN_KEY") = DirectCast(ctrFooter.FindControl("hidFooterOPNKey"), HtmlControls.HtmlInputHidden).Value
                 End If
                 ' Only rows with no match on footer serial and key are appended. An edited row is
                 ' already in the table and must not be added twice.
-                If dt.Select("PP_SLNO='" + DirectCast(ctrTemp.FindControl("hidFooterItemSlno"), HtmlControls.HtmlInputHidden).Value + "' and OPN_KEY='" + DirectCast(ctrTemp.FindControl("hidFooterOPNKey"), HtmlControls.HtmlInputHidden).Value + "'").Count = 0 Then
+                If dt.Select("PP_SLNO='" + DirectCast(ctrFooter.FindControl("hidFooterItemSlno"), HtmlControls.HtmlInputHidden).Value + "' and OPN_KEY='" + DirectCast(ctrFooter.FindControl("hidFooterOPNKey"), HtmlControls.HtmlInputHidden).Value + "'").Count = 0 Then
                     dt.Rows.Add(dr)
                 End If
 
@@ -173,16 +173,16 @@ Partial Class EMR_AntenatalCourse
                 rptPregDetail.Controls(rptPregDetail.Controls.Count - 1).Controls(0).FindControl("txtfooteryear").Focus()
 ' Failed checks jump here, which skips the rebind and leaves the footer entries as typed.
 LastHere:
-            ' CommandArgument must be "serial,key". Fewer than two parts makes Str(1) throw.
+            ' CommandArgument must be "serial,key". Fewer than two parts makes EditArgs(1) throw.
             Case "EditRow"
                 ' Editing only loads the chosen row into the footer. The row stays in the list
                 ' unchanged until AddRow applies the footer values.
                 hdnPregMode.Value = "E"
                 With rptPregDetail
                     dt.Clear()
-                    Str = e.CommandArgument.ToString().Split(",")
+                    EditArgs = e.CommandArgument.ToString().Split(",")
                     For SelectIndex = 0 To rptPregDetail.Items.Count - 1
-                        If Str(0) = CType(.Items.Item(SelectIndex).FindControl("hidItemSlno"), HtmlControls.HtmlInputHidden).Value And Str(1) = CType(rptPregDetail.Items.Item(SelectIndex).FindControl("hidOPNKey"), HtmlControls.HtmlInputHidden).Value Then
+                        If EditArgs(0) = CType(.Items.Item(SelectIndex).FindControl("hidItemSlno"), HtmlControls.HtmlInputHidden).Value And EditArgs(1) = CType(rptPregDetail.Items.Item(SelectIndex).FindControl("hidOPNKey"), HtmlControls.HtmlInputHidden).Value Then
                             With rptPregDetail.Controls(rptPregDetail.Controls.Count - 1).Controls(0)
                                 CType(.FindControl("hidfooterItemSlno"), HtmlControls.HtmlInputHidden).Value = CType(rptPregDetail.Items.Item(SelectIndex).FindControl("hidItemSlno"), HtmlControls.HtmlInputHidden).Value
                                 CType(.FindControl("txtfooteryear"), HtmlControls.HtmlInputText).Value = CType(rptPregDetail.Items.Item(SelectIndex).FindControl("hidYear"), HtmlControls.HtmlInputHidden).Value
@@ -205,11 +205,11 @@ LastHere:
             Case "DeleteRow"
                 With rptPregDetail
                     dt.Clear()
-                    Temp = e.CommandArgument.ToString().Split(",")
+                    DeleteArgs = e.CommandArgument.ToString().Split(",")
                     For ChangedIndex = 0 To rptPregDetail.Items.Count - 1
                         ' Keeps every row except the target, and keeps the target too when its
                         ' Saved flag is "T".
-                        If Temp(0) <> CType(.Items.Item(ChangedIndex).FindControl("hidItemSlno"), HtmlControls.HtmlInputHidden).Value Or Temp(1) <> CType(.Items.Item(ChangedIndex).FindControl("hidOPNKey"), HtmlControls.HtmlInputHidden).Value Or CType(.Items.Item(ChangedIndex).FindControl("hidSaved"), HtmlControls.HtmlInputHidden).Value = "T" Then
+                        If DeleteArgs(0) <> CType(.Items.Item(ChangedIndex).FindControl("hidItemSlno"), HtmlControls.HtmlInputHidden).Value Or DeleteArgs(1) <> CType(.Items.Item(ChangedIndex).FindControl("hidOPNKey"), HtmlControls.HtmlInputHidden).Value Or CType(.Items.Item(ChangedIndex).FindControl("hidSaved"), HtmlControls.HtmlInputHidden).Value = "T" Then
                             dr = dt.NewRow()
                             ' Serials are renumbered from 1 in list order, so deleting unsaved row
                             ' 2 of 1, 2, 3 leaves 1, 2. A serial read before a delete may then
@@ -228,7 +228,7 @@ LastHere:
                             dr.Item("Saved") = CType(.Items.Item(ChangedIndex).FindControl("hidSaved"), HtmlControls.HtmlInputHidden).Value
                             ' Only the targeted saved row is newly flagged. Other rows keep their
                             ' previous Removed value.
-                            If Temp(0) = CType(.Items.Item(ChangedIndex).FindControl("hidItemSlno"), HtmlControls.HtmlInputHidden).Value And Temp(1) = CType(.Items.Item(ChangedIndex).FindControl("hidOPNKey"), HtmlControls.HtmlInputHidden).Value And CType(.Items.Item(ChangedIndex).FindControl("hidSaved"), HtmlControls.HtmlInputHidden).Value = "T" Then
+                            If DeleteArgs(0) = CType(.Items.Item(ChangedIndex).FindControl("hidItemSlno"), HtmlControls.HtmlInputHidden).Value And DeleteArgs(1) = CType(.Items.Item(ChangedIndex).FindControl("hidOPNKey"), HtmlControls.HtmlInputHidden).Value And CType(.Items.Item(ChangedIndex).FindControl("hidSaved"), HtmlControls.HtmlInputHidden).Value = "T" Then
                                 dr.Item("Removed") = "T"
                             Else
                                 dr.Item("Removed") = CType(.Items.Item(ChangedIndex).FindControl("hidRemoved"), HtmlControls.HtmlInputHidden).Value
