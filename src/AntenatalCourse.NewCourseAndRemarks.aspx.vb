@@ -64,7 +64,7 @@ Partial Class EMR_AntenatalCourse
     ''' </summary>
     Protected Sub rptObstetricsRemarks_ItemCommand(source As Object, e As RepeaterCommandEventArgs) Handles rptObstetricsRemarks.ItemCommand
 
-        Dim strDate As Date
+        Dim remarkDate As Date
         Dim dtObstetricsRemarks As DataTable
         Dim objGen As New GenFunction
         Dim drObstetricsRemarksandRow As DataRow
@@ -96,37 +96,37 @@ Partial Class EMR_AntenatalCourse
         dtObstetricsRemarks.Columns.Add("Removed")
         dtObstetricsRemarks.Columns.Add("OPN_KEY")
 
-        Dim AddButton As Control
+        Dim FooterItem As Control
         Dim i As Integer
-        Dim RmBt As Control
+        Dim RemarksFooter As Control
 
         ' Row commands other than these three fall through with no effect.
         Select Case e.CommandName
             Case "AddRow"
                 ' The last child of the repeater is the footer, which holds the entry inputs. If
                 ' its first control is hidden, AddRow does nothing.
-                If CType(rptObstetricsRemarks.Controls(rptObstetricsRemarks.Controls.Count - 1).Controls(0), Control).Visible = False Then
+                If rptObstetricsRemarks.Controls(rptObstetricsRemarks.Controls.Count - 1).Controls(0).Visible = False Then
 
                 Else
-                    RmBt = rptObstetricsRemarks.Controls(rptObstetricsRemarks.Controls.Count - 1).Controls(0)
+                    RemarksFooter = rptObstetricsRemarks.Controls(rptObstetricsRemarks.Controls.Count - 1).Controls(0)
                     ' The date is the only required field.
-                    If CType(RmBt.FindControl("txtDate"), HtmlInputText).Value = "" Then
+                    If CType(RemarksFooter.FindControl("txtDate"), HtmlInputText).Value = "" Then
                         RunScript("ShowError('Warning','Obstetric Remarks Date cannot be blank');", False)
-                        CType(RmBt.FindControl("txtDate"), HtmlInputText).Focus()
+                        CType(RemarksFooter.FindControl("txtDate"), HtmlInputText).Focus()
                         Exit Sub
                     Else
                         ' A value made only of spaces is not empty but trims to nothing, so the
                         ' else branch reports it as invalid.
-                        If CType(RmBt.FindControl("txtDate"), HtmlInputText).Value.Trim.Length > 0 Then
+                        If CType(RemarksFooter.FindControl("txtDate"), HtmlInputText).Value.Trim.Length > 0 Then
                             ' The date must parse in dd/MM/yyyy form, e.g. "05/03/2024".
-                            If objGen.ConvertToDate(CType(RmBt.FindControl("txtDate"), HtmlInputText).Value.Trim, strDate, "dd/MM/yyyy") = False Then
+                            If objGen.ConvertToDate(CType(RemarksFooter.FindControl("txtDate"), HtmlInputText).Value.Trim, remarkDate, "dd/MM/yyyy") = False Then
                                 objGen.RunScript(Me, "ShowError('Warning','Invalid Date ');", False)
-                                CType(RmBt.FindControl("txtDate"), HtmlInputText).Focus()
+                                CType(RemarksFooter.FindControl("txtDate"), HtmlInputText).Focus()
                                 Exit Sub
                             End If
                         Else
                             objGen.RunScript(Me, "ShowError('Warning','Invalid Date ');", False)
-                            CType(RmBt.FindControl("txtDate"), HtmlInputText).Focus()
+                            CType(RemarksFooter.FindControl("txtDate"), HtmlInputText).Focus()
                             Exit Sub
                         End If
                     End If
@@ -165,16 +165,16 @@ Partial Class EMR_AntenatalCourse
                         Next
                     End With
 
-                    AddButton = rptObstetricsRemarks.Controls(rptObstetricsRemarks.Controls.Count - 1).Controls(0)
+                    FooterItem = rptObstetricsRemarks.Controls(rptObstetricsRemarks.Controls.Count - 1).Controls(0)
 
                     ' Update in place only when the footer was filled by EditRow (mode "E") and
                     ' its number and key still match a row. The mode is cleared so the next add
                     ' creates a new row.
-                    If Not dtObstetricsRemarks.Select("ORN_SLNo='" + CType(AddButton.FindControl("hidFooterItemSlno"), HtmlInputHidden).Value + "' and OPN_KEY='" + CType(AddButton.FindControl("hidFooterOPNKey"), HtmlInputHidden).Value + "'").Count = 0 And hdnRemarksMode.Value = "E" Then
+                    If Not dtObstetricsRemarks.Select("ORN_SLNo='" + CType(FooterItem.FindControl("hidFooterItemSlno"), HtmlInputHidden).Value + "' and OPN_KEY='" + CType(FooterItem.FindControl("hidFooterOPNKey"), HtmlInputHidden).Value + "'").Count = 0 And hdnRemarksMode.Value = "E" Then
                         hdnRemarksMode.Value = ""
                         ' The row returned by Select belongs to the table, so the assignments
                         ' below change it directly.
-                        drObstetricsRemarksandRow = dtObstetricsRemarks.Select("ORN_SLNo='" + CType(AddButton.FindControl("hidfooterItemSlno"), HtmlInputHidden).Value + "' and OPN_KEY='" + CType(AddButton.FindControl("hidFooterOPNKey"), HtmlInputHidden).Value + "'").FirstOrDefault
+                        drObstetricsRemarksandRow = dtObstetricsRemarks.Select("ORN_SLNo='" + CType(FooterItem.FindControl("hidfooterItemSlno"), HtmlInputHidden).Value + "' and OPN_KEY='" + CType(FooterItem.FindControl("hidFooterOPNKey"), HtmlInputHidden).Value + "'").FirstOrDefault
                     Else
                         ' Otherwise a new row is built. It is unsaved and not removed, so
                         ' DeleteRow will drop it outright rather than mark it.
@@ -184,34 +184,34 @@ Partial Class EMR_AntenatalCourse
                         drObstetricsRemarksandRow("Removed") = "F"
                     End If
 
-                    drObstetricsRemarksandRow("ORD_DATE") = CType(AddButton.FindControl("txtDate"), HtmlInputText).Value
-                    drObstetricsRemarksandRow("ORC_BLOODGROUP") = CType(AddButton.FindControl("txtBloodGroup"), HtmlInputText).Value
-                    drObstetricsRemarksandRow("ORC_HAEMOGLOBIN") = CType(AddButton.FindControl("txtHaemoglobin"), HtmlInputText).Value
-                    drObstetricsRemarksandRow("ORC_URINE") = CType(AddButton.FindControl("txtUrine"), HtmlInputText).Value
-                    drObstetricsRemarksandRow("ORC_RBS") = CType(AddButton.FindControl("txtRBS"), HtmlInputText).Value
-                    drObstetricsRemarksandRow("ORC_GCT") = CType(AddButton.FindControl("txtGCT"), HtmlInputText).Value
-                    drObstetricsRemarksandRow("ORC_GTT") = CType(AddButton.FindControl("txtGTT"), HtmlInputText).Value
-                    drObstetricsRemarksandRow("ORC_HBSAG") = CType(AddButton.FindControl("txtHBSAG"), HtmlInputText).Value
-                    drObstetricsRemarksandRow("ORC_HIV") = CType(AddButton.FindControl("txtHIV"), HtmlInputText).Value
-                    drObstetricsRemarksandRow("ORC_VRDL") = CType(AddButton.FindControl("txtVRDL"), HtmlInputText).Value
-                    drObstetricsRemarksandRow("ORC_TSH") = CType(AddButton.FindControl("txtTSH"), HtmlInputText).Value
-                    drObstetricsRemarksandRow("ORC_PLATELET") = CType(AddButton.FindControl("txtPlatelet"), HtmlInputText).Value
-                    drObstetricsRemarksandRow("ORC_HCV") = CType(AddButton.FindControl("txtHCV"), HtmlInputText).Value
-                    drObstetricsRemarksandRow("ORC_HBA1C") = CType(AddButton.FindControl("txtHBA1C"), HtmlInputText).Value
-                    drObstetricsRemarksandRow("ORC_FBS") = CType(AddButton.FindControl("txtFBS"), HtmlInputText).Value
-                    drObstetricsRemarksandRow("ORC_PPBS") = CType(AddButton.FindControl("txtPPBS"), HtmlInputText).Value
+                    drObstetricsRemarksandRow("ORD_DATE") = CType(FooterItem.FindControl("txtDate"), HtmlInputText).Value
+                    drObstetricsRemarksandRow("ORC_BLOODGROUP") = CType(FooterItem.FindControl("txtBloodGroup"), HtmlInputText).Value
+                    drObstetricsRemarksandRow("ORC_HAEMOGLOBIN") = CType(FooterItem.FindControl("txtHaemoglobin"), HtmlInputText).Value
+                    drObstetricsRemarksandRow("ORC_URINE") = CType(FooterItem.FindControl("txtUrine"), HtmlInputText).Value
+                    drObstetricsRemarksandRow("ORC_RBS") = CType(FooterItem.FindControl("txtRBS"), HtmlInputText).Value
+                    drObstetricsRemarksandRow("ORC_GCT") = CType(FooterItem.FindControl("txtGCT"), HtmlInputText).Value
+                    drObstetricsRemarksandRow("ORC_GTT") = CType(FooterItem.FindControl("txtGTT"), HtmlInputText).Value
+                    drObstetricsRemarksandRow("ORC_HBSAG") = CType(FooterItem.FindControl("txtHBSAG"), HtmlInputText).Value
+                    drObstetricsRemarksandRow("ORC_HIV") = CType(FooterItem.FindControl("txtHIV"), HtmlInputText).Value
+                    drObstetricsRemarksandRow("ORC_VRDL") = CType(FooterItem.FindControl("txtVRDL"), HtmlInputText).Value
+                    drObstetricsRemarksandRow("ORC_TSH") = CType(FooterItem.FindControl("txtTSH"), HtmlInputText).Value
+                    drObstetricsRemarksandRow("ORC_PLATELET") = CType(FooterItem.FindControl("txtPlatelet"), HtmlInputText).Value
+                    drObstetricsRemarksandRow("ORC_HCV") = CType(FooterItem.FindControl("txtHCV"), HtmlInputText).Value
+                    drObstetricsRemarksandRow("ORC_HBA1C") = CType(FooterItem.FindControl("txtHBA1C"), HtmlInputText).Value
+                    drObstetricsRemarksandRow("ORC_FBS") = CType(FooterItem.FindControl("txtFBS"), HtmlInputText).Value
+                    drObstetricsRemarksandRow("ORC_PPBS") = CType(FooterItem.FindControl("txtPPBS"), HtmlInputText).Value
 
                     ' A footer with no key takes the page's current key. New rows therefore belong
                     ' to the course being edited.
-                    If CType(AddButton.FindControl("hidFooterOPNKey"), HtmlInputHidden).Value = "" Then
+                    If CType(FooterItem.FindControl("hidFooterOPNKey"), HtmlInputHidden).Value = "" Then
                         drObstetricsRemarksandRow("OPN_KEY") = hidOPNKey.Value
                     Else
-                        drObstetricsRemarksandRow("OPN_KEY") = CType(AddButton.FindControl("hidFooterOPNKey"), HtmlInputHidden).Value
+                        drObstetricsRemarksandRow("OPN_KEY") = CType(FooterItem.FindControl("hidFooterOPNKey"), HtmlInputHidden).Value
                     End If
 
                     ' A matching row already exists in the table when updating, so a row is added
                     ' only when there was no match.
-                    If dtObstetricsRemarks.Select("ORN_SLNo='" + CType(AddButton.FindControl("hidFooterItemSlno"), HtmlInputHidden).Value + "' and OPN_KEY='" + CType(AddButton.FindControl("hidFooterOPNKey"), HtmlInputHidden).Value + "'").Count = 0 Then
+                    If dtObstetricsRemarks.Select("ORN_SLNo='" + CType(FooterItem.FindControl("hidFooterItemSlno"), HtmlInputHidden).Value + "' and OPN_KEY='" + CType(FooterItem.FindControl("hidFooterOPNKey"), HtmlInputHidden).Value + "'").Count = 0 Then
                         dtObstetricsRemarks.Rows.Add(drObstetricsRemarksandRow)
                     End If
 
@@ -222,7 +222,7 @@ Partial Class EMR_AntenatalCourse
 
                     ' DataBind recreates the footer, so it is looked up again before focusing its
                     ' date box.
-                    CType(rptObstetricsRemarks.Controls(rptObstetricsRemarks.Controls.Count - 1).Controls(0).FindControl("txtDate"), Control).Focus()
+                    rptObstetricsRemarks.Controls(rptObstetricsRemarks.Controls.Count - 1).Controls(0).FindControl("txtDate").Focus()
                 End If
             ' Copies the chosen row into the footer inputs and sets edit mode. The list itself is
             ' not rebound.
@@ -243,28 +243,28 @@ Partial Class EMR_AntenatalCourse
                         ' across courses.
                         If strItem(0) = CType(.Items(j).FindControl("hidItemSlno"), HtmlInputHidden).Value And strItem(1) = CType(rptObstetricsRemarks.Items(j).FindControl("hidOPNKey"), HtmlInputHidden).Value Then
 
-                            AddButton = rptObstetricsRemarks.Controls(rptObstetricsRemarks.Controls.Count - 1).Controls(0)
+                            FooterItem = rptObstetricsRemarks.Controls(rptObstetricsRemarks.Controls.Count - 1).Controls(0)
 
-                            CType(AddButton.FindControl("hidfooterItemSlno"), HtmlInputHidden).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidItemSlno"), HtmlInputHidden).Value
-                            CType(AddButton.FindControl("txtDate"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidDate"), HtmlInputHidden).Value
-                            CType(AddButton.FindControl("txtBloodGroup"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidBloodGroup"), HtmlInputHidden).Value
-                            CType(AddButton.FindControl("txtHaemoglobin"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidHaemoglobin"), HtmlInputHidden).Value
-                            CType(AddButton.FindControl("txtUrine"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidUrine"), HtmlInputHidden).Value
-                            CType(AddButton.FindControl("txtRBS"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidRBS"), HtmlInputHidden).Value
-                            CType(AddButton.FindControl("txtGCT"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidGCT"), HtmlInputHidden).Value
-                            CType(AddButton.FindControl("txtGTT"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidGTT"), HtmlInputHidden).Value
-                            CType(AddButton.FindControl("txtHBSAG"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidHBSAG"), HtmlInputHidden).Value
-                            CType(AddButton.FindControl("txtHIV"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidHIV"), HtmlInputHidden).Value
-                            CType(AddButton.FindControl("txtVRDL"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidVRDL"), HtmlInputHidden).Value
-                            CType(AddButton.FindControl("txtTSH"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidTSH"), HtmlInputHidden).Value
-                            CType(AddButton.FindControl("txtPlatelet"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidPlatelet"), HtmlInputHidden).Value
-                            CType(AddButton.FindControl("txtHCV"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidHCV"), HtmlInputHidden).Value
-                            CType(AddButton.FindControl("txtHBA1C"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidHBA1C"), HtmlInputHidden).Value
-                            CType(AddButton.FindControl("txtFBS"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidFBS"), HtmlInputHidden).Value
-                            CType(AddButton.FindControl("txtPPBS"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidPPBS"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("hidfooterItemSlno"), HtmlInputHidden).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidItemSlno"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("txtDate"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidDate"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("txtBloodGroup"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidBloodGroup"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("txtHaemoglobin"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidHaemoglobin"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("txtUrine"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidUrine"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("txtRBS"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidRBS"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("txtGCT"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidGCT"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("txtGTT"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidGTT"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("txtHBSAG"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidHBSAG"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("txtHIV"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidHIV"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("txtVRDL"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidVRDL"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("txtTSH"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidTSH"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("txtPlatelet"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidPlatelet"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("txtHCV"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidHCV"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("txtHBA1C"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidHBA1C"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("txtFBS"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidFBS"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("txtPPBS"), HtmlInputText).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidPPBS"), HtmlInputHidden).Value
                             ' The key is copied with the data so that AddRow's match on number and
                             ' key finds this row again.
-                            CType(AddButton.FindControl("hidFooterOPNKey"), HtmlInputHidden).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidOPNKey"), HtmlInputHidden).Value
+                            CType(FooterItem.FindControl("hidFooterOPNKey"), HtmlInputHidden).Value = CType(rptObstetricsRemarks.Items(j).FindControl("hidOPNKey"), HtmlInputHidden).Value
 
                         End If
                     Next
@@ -272,7 +272,7 @@ Partial Class EMR_AntenatalCourse
 
                 End With
 
-                CType(rptObstetricsRemarks.Controls(rptObstetricsRemarks.Controls.Count - 1).Controls(0).FindControl("txtDate"), Control).Focus()
+                rptObstetricsRemarks.Controls(rptObstetricsRemarks.Controls.Count - 1).Controls(0).FindControl("txtDate").Focus()
             ' An unsaved target is dropped from the list. A saved target is kept but marked
             ' removed, so ItemDataBound hides it and the removal is still carried in its hidden
             ' field. All other rows are kept unchanged.
@@ -331,7 +331,7 @@ Partial Class EMR_AntenatalCourse
                 rptObstetricsRemarks.DataBind()
                 ' The footer is looked up again after rebinding because the old controls were
                 ' replaced.
-                CType(rptObstetricsRemarks.Controls(rptObstetricsRemarks.Controls.Count - 1).Controls(0).FindControl("txtDate"), Control).Focus()
+                rptObstetricsRemarks.Controls(rptObstetricsRemarks.Controls.Count - 1).Controls(0).FindControl("txtDate").Focus()
 
         End Select
     End Sub
